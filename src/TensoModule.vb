@@ -71,6 +71,16 @@ Module TensoModule
         iWarning
         iExit
     End Enum
+    Public Enum E_RunningMode
+        FORNEW_RESULTS = 0
+        FORNEW_PROGRAM = 1
+        FORREPEAT_PROGRAM = 2
+        FORREPEAT_TEST = 3
+    End Enum
+    Public Enum E_JobStatus
+        JOB_PENDING = 1
+        JOB_EXECUTING = 2
+    End Enum
 #End Region
 #Region "   VARIABLES"
     'delimiter between decimals and digits. pc system dependant was ','

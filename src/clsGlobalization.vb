@@ -10,8 +10,8 @@ Public Class clsGlobalization
     ''' <summary>
     ''' Loads the caption table from AttrPath and the message table from MsgsPath, each the first
     ''' table of its decrypted DataSet. Returns False as soon as one cannot be read, so a failed
-    ''' messages read leaves the caption table loaded. DecryptXML is outside the Try, so its
-    ''' exceptions are not turned into False.
+    ''' messages read leaves the caption table loaded. DecryptXML is inside the Try, so a missing or
+    ''' undecryptable file is turned into False as well.
     ''' </summary>
     Function ReadXmlCulture(ByVal AttrPath As String, _
                             ByVal MsgsPath As String, ByVal CryptKey As String) As Boolean
@@ -19,19 +19,20 @@ Public Class clsGlobalization
 
         Dim clsSec As New clsSecurity
         clsSec.CryptKey = CryptKey
-        Dim stream As Stream = clsSec.DecryptXML(AttrPath)
+        Dim stream As Stream
 
         ds = New DataSet
         Try
+            stream = clsSec.DecryptXML(AttrPath)
             ds.ReadXml(stream, XmlReadMode.ReadSchema)
             pTableCntAttribute = ds.Tables(0)
         Catch ex As Exception
             Return False
         End Try
-        stream = clsSec.DecryptXML(MsgsPath)
 
         ds = New DataSet
         Try
+            stream = clsSec.DecryptXML(MsgsPath)
             ds.ReadXml(stream, XmlReadMode.ReadSchema)
             pTableCntMessages = ds.Tables(0)
         Catch ex As Exception
@@ -47,7 +48,7 @@ Public Class clsGlobalization
     ''' break: "Limit %% reached&amp;&amp;Stop" with "50" gives "Limit 50 reached", then "Stop" on
     ''' the next line.
     ''' </summary>
-    Function GetMessage(ByVal MsgKey As String, ByVal sSubst As String) As String
+    Function GetMessage(ByVal MsgKey As String, Optional ByVal sSubst As String = "") As String
         Dim rows() As DataRow = Nothing
         Dim message As String = "Unknown message code " + MsgKey
         Try

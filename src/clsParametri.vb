@@ -14,6 +14,11 @@ Public Class clsParametri
         ' Without the refresh, ConfigurationManager.AppSettings would keep returning the cached
         ' old value until restart.
         ConfigurationManager.RefreshSection("appSettings")
+        ' Mono's RefreshSection does nothing and keeps the configuration it read first. Dropping it
+        ' makes the next read load the saved file, as RefreshSection does on .NET (where the field
+        ' is not found and nothing happens).
+        Dim cs As Object = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
+        cs?.GetType.GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(cs, Nothing)
     End Sub
 
     Public Property MainConnection() As String

@@ -60,9 +60,6 @@ Public Class frmMain
         '------------------------
         TextFilePath = Application.StartupPath & "\App_LocalResource\TT_"
 
-        'Compose plugin file path and check passwords
-        Dim MsgSrc As Stream = ObjSecurity.DecryptXML(TextFilePath & "CCC.CXL")
-
         'Smart culture initialization
         ConvPrepare()
 
@@ -74,6 +71,9 @@ Public Class frmMain
 
         ' Any error while reading the index is ignored and start-up goes on.
         Try
+            'Compose plugin file path and check passwords
+            Dim MsgSrc As Stream = ObjSecurity.DecryptXML(TextFilePath & "CCC.CXL")
+
             'Read Language File
             dts.ReadXml(MsgSrc, XmlReadMode.ReadSchema)
             dtb = dts.Tables(0)

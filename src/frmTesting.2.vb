@@ -8,9 +8,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmTesting
     Inherits System.Windows.Forms.Form
 
-    Private Property cmdJob3 As System.Windows.Forms.Button
-    Private Property cmdJob5 As System.Windows.Forms.Button
-
     Private Sub frmTesting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         bRunning = False
         ZedDashColor = Color.SlateGray

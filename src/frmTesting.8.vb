@@ -626,11 +626,11 @@ Partial Public Class frmTesting
         Paint_Elongationgraph()
     End Sub
 
-    Private Sub NoZoom3()
+    Private Sub NoZoomTriple()
         Paint_GForceGraph()
     End Sub
 
-    Private Sub NoZoom4()
+    Private Sub SideGraph4_NoZoom()
         Paint_GElongationGraph()
     End Sub
 

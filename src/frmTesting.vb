@@ -51,7 +51,7 @@ Partial Public Class frmTesting
     Friend WithEvents DeleteMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents DeleteSingle As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents lbIntestaQueue As Label
+    Friend WithEvents lbIntestaQueue As System.Windows.Forms.Label
 
     Private Const G23ColumnsToShow As Integer = 100
 
