@@ -125,6 +125,10 @@ Public Class frmMsgBox
         cmd1.Text = sCmd1_Text.Trim              'Cmd1
         cmd2.Text = sCmd2_Text.Trim              'Cmd2
         cmd3.Text = sCmd3_Text.Trim              'Cmd3
+        ' The tag of the pressed button becomes mboxRetVal.
+        cmd1.Tag = sCmd1_Tag
+        cmd2.Tag = sCmd2_Tag
+        cmd3.Tag = sCmd3_Tag
         'Visualizza/Nasconde i pulsanti comando
         cmd1.Visible = (cmd1.Text <> "")         'Visibile se il nome del pulsante non è stringa vuota
         cmd2.Visible = (cmd2.Text <> "")         'Visibile se il nome del pulsante non è stringa vuota

@@ -164,7 +164,7 @@ Partial Public Class frmTesting
     ''' <summary>
     ''' Horizontal scrolling shifts header, body and footer. The fixed label column stays untouched.
     ''' </summary>
-    Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
         DrawHeader()
         DrawBody()
         DrawFooter()
@@ -176,16 +176,16 @@ Partial Public Class frmTesting
     ''' bWheel limits wheel scrolling of the grid to while the pointer is over the vertical
     ''' scrollbar.
     ''' </summary>
-    Private Sub VScrollBar1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub VScrollBar1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles VScrollBar1.MouseEnter
         bWheel = True
     End Sub
-    Private Sub VScrollBar1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub VScrollBar1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles VScrollBar1.MouseLeave
         bWheel = False
     End Sub
     ''' <summary>
     ''' Vertical scrolling changes only body rows. Header and statistics rows stay in place.
     ''' </summary>
-    Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
         DrawBody()
         MyPicGraph.Image = Bmp
     End Sub
@@ -211,7 +211,7 @@ Partial Public Class frmTesting
             DataGridMenu.Show()
         End If
     End Sub
-    Private Sub DGMenu1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DGMenu1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGMenu1.Click
         ' Both flags toggle together and stay in step only if they start equal.
         bGridGroupped = Not bGridGroupped
         bGraphGroupped = Not bGraphGroupped
@@ -225,13 +225,16 @@ Partial Public Class frmTesting
         MyPicGraph.Image = Bmp
         Cursor = Cursors.Default
     End Sub
-    Private Sub cmdJob7_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdJob7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdJob7.Click
         With frmDataRetrieve
             .LastJobID = -1
             .ShowDialog()
         End With
     End Sub
-    Private Sub DeleteSingle_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdJob6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdJob6.Click
+        frmAbout.ShowDialog()
+    End Sub
+    Private Sub DeleteSingle_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteSingle.Click
 
         With frmMsgBox
             .mboxFormText = ObjGlobalization.GetMessage("ZDelete", "")
@@ -286,7 +289,7 @@ Partial Public Class frmTesting
         GetJobData()
 
     End Sub
-    Private Sub DeleteAll_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteAll.Click
 
         With frmMsgBox
             .mboxFormText = ObjGlobalization.GetMessage("ZDelete", "")

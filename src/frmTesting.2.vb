@@ -116,7 +116,7 @@ Partial Public Class frmTesting
         bRunning = True
     End Sub
 
-    Private Sub cmdClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Dim frmTemp As frmMsgBox
         ' Closing is refused while the consumer is running. The consumer is destroyed only when it
         ' is idle.
@@ -140,7 +140,7 @@ Partial Public Class frmTesting
         Me.Close()
     End Sub
 
-    Private Sub cmdJob4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdJob4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdJob4.Click
         Dim frmTemp As frmPrograms
 
         frmTemp = frmPrograms
@@ -154,7 +154,7 @@ Partial Public Class frmTesting
         frmTemp = Nothing
     End Sub
 
-    Private Sub cmdJob1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdJob1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdJob1.Click
         Dim iJobSelected As Integer = 0
         Dim frmTemp As frmNewJob
 
@@ -222,7 +222,7 @@ Partial Public Class frmTesting
         MyPicGraph.Image = Bmp
     End Sub
 
-    Private Sub cmdJob3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdJob3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdJob3.Click
         Dim ex As Exception
 
         If cmdJob3.Text = "" Then Return
@@ -319,7 +319,7 @@ Partial Public Class frmTesting
 
     End Sub
 
-    Private Sub cmdJob2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdJob2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdJob2.Click
         Dim frmTemp As frmNewJob
         Dim objJob As New clsJob
 

@@ -317,11 +317,11 @@ Partial Public Class frmTesting
 
     End Sub
 
-    Private Sub cmbJobQueue_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbJobQueue_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbJobQueue.KeyDown
         ' Typing can't edit the text. Delete still reaches PreviewKeyDown, which fires first.
         e.SuppressKeyPress = True
     End Sub
-    Private Sub cmbJobQueue_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cmbJobQueue_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmbJobQueue.MouseUp
         ' Right-click only. There is no delete menu when KeepJob is "N" or the queue is empty.
         If e.Button <> Windows.Forms.MouseButtons.Right Then Exit Sub
         If objParam.KeepJob = "N" Then Exit Sub
@@ -345,7 +345,7 @@ Partial Public Class frmTesting
     ''' Plain Delete just clears and reloads the list. Shift+Delete asks first and then removes the
     ''' job.
     ''' </summary>
-    Private Sub cmbJobQueue_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs)
+    Private Sub cmbJobQueue_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cmbJobQueue.PreviewKeyDown
         If e.KeyCode <> Keys.Delete Then Exit Sub
         If e.Shift Then
             With frmMsgBox
@@ -401,7 +401,7 @@ Partial Public Class frmTesting
         Me.GetJobList(0)
         Me.GetJobData()
     End Sub
-    Private Sub cmbJobQueue_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbJobQueue_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbJobQueue.SelectedIndexChanged
         ' Selection is ignored unless bRunning is set, and also while the consumer runs, so
         ' JobToProcess holds still during that time.
         If Not bRunning Then Exit Sub

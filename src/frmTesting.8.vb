@@ -275,7 +275,7 @@ Partial Public Class frmTesting
 
 #Region "Eventi delle Pagine"
 
-    Private Sub cmdJob9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdJob9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdJob9.Click
         ' GraphPos cycles through 0 to 3, one step per click.
         GraphPos += 1
         If GraphPos > 3 Then GraphPos = 0
@@ -566,7 +566,7 @@ Partial Public Class frmTesting
 
 #Region "Menu Contestuale MainGraph"
 
-    Private Sub MainGraph_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+    Private Sub MainGraph_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles MainGraph.ContextMenuBuilder
         'Questo codice è eseguito quando a su MainGraph viene fatto clic destro.
         menuStrip.Items.Remove(menuStrip.Items("copy"))
         menuStrip.Items.Remove(menuStrip.Items("page_setup"))
@@ -742,7 +742,7 @@ Partial Public Class frmTesting
         End With
     End Sub
 
-    Private Sub SideGraph1_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+    Private Sub SideGraph1_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles SideGraph1.ContextMenuBuilder
         'Questo codice è eseguito quando a su SideGraph1 viene fatto clic destro.
         menuStrip.Items.Clear()
         menuStrip.Items.Add("No Zoom", Nothing, New EventHandler(AddressOf NoZoom1))
@@ -752,7 +752,7 @@ Partial Public Class frmTesting
 
     End Sub
 
-    Private Sub SideGraph2_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+    Private Sub SideGraph2_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles SideGraph2.ContextMenuBuilder
         'Questo codice è eseguito quando a su SideGraph2 viene fatto clic destro.
         menuStrip.Items.Clear()
         menuStrip.Items.Add("No Zoom", Nothing, New EventHandler(AddressOf NoZoom2))
@@ -765,7 +765,7 @@ Partial Public Class frmTesting
     ''' <summary>
     ''' Menu Contestuale SideGraph3
     ''' </summary>
-    Private Sub SideGraph3_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+    Private Sub SideGraph3_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles SideGraph3.ContextMenuBuilder
         'Questo codice è eseguito quando a su SideGraph3 viene fatto clic destro.
         menuStrip.Items.Clear()
         menuStrip.Items.Add("No Zoom", Nothing, New EventHandler(AddressOf NoZoomTriple))

@@ -11,7 +11,7 @@ Partial Public Class frmTesting
     Private Sub SideGraph4_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, _
                 ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, _
                 ByVal mousePt As System.Drawing.Point, _
-                ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+                ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles SideGraph4.ContextMenuBuilder
         ' The default ZedGraph items are dropped so that only "No Zoom" is offered.
         menuStrip.Items.Clear()
         menuStrip.Items.Add("No Zoom", Nothing, New EventHandler(AddressOf SideGraph4_NoZoom))

@@ -138,7 +138,7 @@ Partial Class frmTesting
         Me.cmdJob3.Name = "cmdJob3"
         Me.cmdJob3.Size = New System.Drawing.Size(131, 42)
         Me.cmdJob3.TabIndex = 2
-        Me.cmdJob3.Text = "START"
+        Me.cmdJob3.Text = "START|SUSPEND|RESUME"
         Me.cmdJob3.UseVisualStyleBackColor = False
         '
         'cmdJob4
