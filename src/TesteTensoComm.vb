@@ -9,6 +9,30 @@ Imports System.IO.Ports
 Public Class clsTTSComm
     Inherits SerialPort
 
+    ' Mono's SerialPort throws NotImplementedException from the ReceivedBytesThreshold and
+    ' DiscardNull setters and never raises DataReceived. These stand in with .NET's meaning:
+    ' DataReceived is raised on a worker thread once ReceivedBytesThreshold bytes are waiting.
+    Public Shadows Property ReceivedBytesThreshold As Integer = 1
+    Public Shadows Property DiscardNull As Boolean
+    Public Shadows Event DataReceived As SerialDataReceivedEventHandler
+
+    Public Shadows Sub Open()
+        MyBase.Open()
+        Dim poll As New Thread(AddressOf PollReceived)
+        poll.IsBackground = True
+        poll.Start()
+    End Sub
+
+    Private Sub PollReceived()
+        Try
+            While IsOpen
+                If BytesToRead >= ReceivedBytesThreshold Then RaiseEvent DataReceived(Me, Nothing) Else Thread.Sleep(5)
+            End While
+        Catch ex As Exception
+            ' The port was closed between the check and the read.
+        End Try
+    End Sub
+
     Public Sub TT_Write(ByVal bArray() As Byte)
         Dim sArray As String = ""
         Dim strMessageSd As String = "Wrt "

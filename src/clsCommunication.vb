@@ -8,6 +8,11 @@ Imports System.Threading
 Public Class clsCommunication
     Inherits SerialPort
 
+    ' Mono's SerialPort throws NotImplementedException from these two setters; nothing here
+    ' handles DataReceived, so they only keep their values.
+    Public Shadows Property ReceivedBytesThreshold As Integer = 1
+    Public Shadows Property DiscardNull As Boolean
+
     Private TT_MasterDevice, TT_SlaveDevice As Byte
     Private TT_TimeOut As Double
     ''' <summary>
