@@ -420,8 +420,8 @@ Partial Public Class frmTesting
             If (objJob.FECURVEAUTOSCALE) Then
                 XMax = objPoints2.YMedio * 2
             Else
-                If IsNumeric(objJob.FECURVEFORCESCALE) Then
-                    XMax = CDbl(objJob.FECURVEFORCESCALE)
+                If IsNumeric(objJob.FECURVEELONGATIONSCALE) Then
+                    XMax = CDbl(objJob.FECURVEELONGATIONSCALE)
                 Else
                     XMax = objPoints2.YMedio * 2
                 End If

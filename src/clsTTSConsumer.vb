@@ -362,7 +362,7 @@ Public Class clsTTSConsumer
 
         Try
             Dim Cn As New SqlClient.SqlConnection
-            Cn.ConnectionString = ConnectionString & ";Asynchronous Processing = true"
+            Cn.ConnectionString = ConnectionString
             Cn.Open()
 
             Dim cm As New SqlClient.SqlCommand
@@ -933,7 +933,7 @@ Endme:
 
         Try
             Dim Cn As New SqlClient.SqlConnection
-            Cn.ConnectionString = ConnectionString & ";Asynchronous Processing = true"
+            Cn.ConnectionString = ConnectionString
             Cn.Open()
 
 
@@ -1071,7 +1071,7 @@ Endme:
     End Function
     Private Sub ResetTestTempTable()
         Dim Cn As New SqlClient.SqlConnection
-        Cn.ConnectionString = ConnectionString & ";Asynchronous Processing = true"
+        Cn.ConnectionString = ConnectionString
         Cn.Open()
 
         Dim cm As New SqlClient.SqlCommand
@@ -1090,7 +1090,7 @@ Endme:
     ''' </summary>
     Private Sub SaveTempTable()
         Dim Cn As New SqlClient.SqlConnection
-        Cn.ConnectionString = ConnectionString & ";Asynchronous Processing = true"
+        Cn.ConnectionString = ConnectionString
         Cn.Open()
         Dim IdJob As Integer
         Dim objJob As New clsJob

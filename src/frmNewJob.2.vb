@@ -161,14 +161,13 @@ Partial Public Class frmNewJob
 
     Private Sub CaricaTipoLavoro()
         Dim tmp(2) As Object
-        ' The ZJobType message must split on '#' into at least three parts, or the Add calls below
-        ' go out of range. The Split result replaces the array declared above.
+        ' The ZJobType message splits on '#' into the measurement types, one item each; without the
+        ' language files it is a single "Unknown message code" item. The Split result replaces the
+        ' array declared above.
         tmp = ObjGlobalization.GetMessage("ZJobType", "").Split("#")
         With cmbMeasureType
             .Items.Clear()
-            .Items.Add(tmp(0))
-            .Items.Add(tmp(1))
-            .Items.Add(tmp(2))
+            .Items.AddRange(tmp)
         End With
     End Sub
 

@@ -511,10 +511,10 @@ Partial Public Class frmNewJob
 
       End If
 
-      ' NextJobToRun is set before the job is saved and queued as executing. Only the job modes
-      ' reach this point; in other modes the button does nothing and the form stays open.
-      NextJobToRun = objJob.IDJOB
+      ' NextJobToRun is the key SaveJob reads back for the new job, queued as executing. Only the
+      ' job modes reach this point; in other modes the button does nothing and the form stays open.
       SaveJob()
+      NextJobToRun = objJob.IDJOB
       SaveJobQueue(E_JobStatus.JOB_EXECUTING)
       SaveTest()
       Me.Close()

@@ -236,7 +236,7 @@ Partial Public Class frmNewJob
             .AddItem(ObjGlobalization.GetMessage("B023"), 23, False, objData.PRTG_HISTOGRAMALLTESTS, True)
 
             'Grafico Istogramma classificato 
-            .AddItem(ObjGlobalization.GetMessage("B024"), 24, False, objData.PRTG_FESPOTEACHBOBIN, True)
+            .AddItem(ObjGlobalization.GetMessage("B024"), 24, False, objData.PRTG_HISTOGRAMEACHBOBIN, True)
 
         End With
 
@@ -257,7 +257,7 @@ Partial Public Class frmNewJob
                 DgRowValues(1) = "= = = = = = = = = = = = ="
                 DgRowValues(3) = 2
             Else
-                If objPrintResults.DisplayResItem.ItemEnabled = False Then
+                If objPrintResults.DisplayResItem.ItemValue = 0 Then
                     DgRowValues(0) = My.Resources.Resource1.Unchecked
                     DgRowValues(3) = 0
                 Else

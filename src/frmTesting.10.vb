@@ -26,13 +26,13 @@ Partial Public Class frmTesting
             If bAverage = True Then
                 Dim N As Integer
                 For N = 0 To AvgSinglePointList.Count - 1
-                    ' Each point gets its own curve so that it can take its own colour xColorM(N).
-                    ' xColorM must hold at least as many entries as the list.
+                    ' Each point gets its own curve so that it can take its own colour xColorM(N + 1);
+                    ' xColorM is filled from index 1.
                     pPointList = New PointPairList
                     pPointList.Clear()
                     pPointList.Add(AvgSinglePointList(N))
-                    pcurve = .AddCurve("", pPointList, xColorM(N), SymbolType.Triangle)
-                    pcurve.Symbol.Fill = New Fill(Color.Blue, xColorM(N), Color.Blue)
+                    pcurve = .AddCurve("", pPointList, xColorM(N + 1), SymbolType.Triangle)
+                    pcurve.Symbol.Fill = New Fill(Color.Blue, xColorM(N + 1), Color.Blue)
                 Next N
             Else
                 Dim N As Integer
@@ -40,8 +40,8 @@ Partial Public Class frmTesting
                     pPointList = New PointPairList
                     pPointList.Clear()
                     pPointList.Add(SinglePointList(N))
-                    pcurve = .AddCurve("", pPointList, xColorM(N), SymbolType.Triangle)
-                    pcurve.Symbol.Fill = New Fill(xColorM(N), Color.Cyan, xColorM(N))
+                    pcurve = .AddCurve("", pPointList, xColorM(N + 1), SymbolType.Triangle)
+                    pcurve.Symbol.Fill = New Fill(xColorM(N + 1), Color.Cyan, xColorM(N + 1))
                 Next N
             End If
 

@@ -278,7 +278,7 @@ Partial Public Class frmTesting
                 iColumnsCount += 1
                 VisibleValueLabels(iColumnsCount) = "Sec Mod"
                 VisibleHeaderLabels(iColumnsCount) = "cN/Tex"
-                FieldNames(iColumnsCount) = "SECANTMODULUS_CNTEX"
+                FieldNames(iColumnsCount) = "SECANTMODULUSFORCE_CNTEX"
                 sPicture(iColumnsCount) = "#0.00"
             End If
             If .DISPLAY_YOUNGMODULUS Then

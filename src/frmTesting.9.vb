@@ -368,8 +368,8 @@ Partial Public Class frmTesting
         If objJob.FECURVEAUTOSCALE Then
             VMax3 = objPoints2.YMedio() * 2
         Else
-            If IsNumeric(objJob.FECURVEFORCESCALE) Then
-                VMax3 = objJob.FECURVEFORCESCALE
+            If IsNumeric(objJob.FECURVEELONGATIONSCALE) Then
+                VMax3 = objJob.FECURVEELONGATIONSCALE
             Else
                 VMax3 = objPoints2.YMedio() * 2
             End If
