@@ -33,6 +33,9 @@ Public Class SessionState
     Public NoCount As Boolean
     Public FmtOnly As Boolean
     Public BrowseTable As Boolean
+    Public Function MemberwiseCloneState() As Object
+        Return MemberwiseClone()
+    End Function
 End Class
 
 Public Class ResultColumn
@@ -164,14 +167,11 @@ Public Class Engine
             End If
             values("@" & pp.Name) = ConvertTo(v, pp.SqlType, "@" & pp.Name)
         Next
-        Dim saved As Boolean = state.NoCount
         Try
             Return Execute(p.Body, values, state)
         Catch ex As SqlError
             ex.Procedure = p.Name
             Throw
-        Finally
-            state.NoCount = saved
         End Try
     End Function
 

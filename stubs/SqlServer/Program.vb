@@ -330,6 +330,9 @@ Public Class Session
             r.Byte1()
             params.Add(New KeyValuePair(Of String, Object)(name, r.Value()))
         End While
+        ' SET options made inside a procedure or sp_executesql last only until it ends, as on SQL
+        ' Server; SqlClient relies on that after FillSchema.
+        Dim saved As SessionState = CType(state.MemberwiseCloneState(), SessionState)
         Try
             Dim results As List(Of StatementResult)
             If String.Compare(procName, "sp_executesql", True) = 0 Then
@@ -349,6 +352,9 @@ Public Class Session
             w.Byte1(&H79) : w.Int4(-6)
             w.Done(&HFE, 2, 0, 0)
         End Try
+        state.NoCount = saved.NoCount
+        state.FmtOnly = saved.FmtOnly
+        state.BrowseTable = saved.BrowseTable
         Return w.ToArray
     End Function
 
