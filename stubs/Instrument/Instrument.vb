@@ -177,6 +177,14 @@ Module Instrument
         Next
 
         Send(13)
+        ' The specimen takes as long as pulling it to break at the written speed; a busy frame (7)
+        ' each second keeps the program's watchdog quiet meanwhile.
+        Dim seconds As Double = n * stepSize * STEP_MM / speed * 60
+        For s As Integer = 1 To CInt(Math.Floor(seconds))
+            Thread.Sleep(1000)
+            Send(7)
+        Next
+        Thread.Sleep(CInt((seconds - Math.Floor(seconds)) * 1000))
         Dim header(5) As Byte
         header(0) = CByte(h0)
         Array.Copy(BitConverter.GetBytes(CInt(Math.Round(gauge / STEP_MM))), 0, header, 1, 4)
