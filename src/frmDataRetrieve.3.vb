@@ -183,13 +183,13 @@ Partial Public Class frmDataRetrieve
   Private Sub cmdRetrieve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRetrieve.Click
     Dim sQuery As String
     ImpostaVisualePerRetrieveMode()
-    sQuery = CostruisciQuery()
-    If bQueryChanged Then
-      If MessageBox.Show("Query has been manually changed. Would you like to execute " & _
+    ' The edited text is checked before CostruisciQuery overwrites it and clears bQueryChanged.
+    If bQueryChanged AndAlso MessageBox.Show("Query has been manually changed. Would you like to execute " & _
                          "this modified query?", "Query changed", MessageBoxButtons.YesNo, _
-                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
-        sQuery = txbQuery.Text
-      End If
+                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+      sQuery = txbQuery.Text
+    Else
+      sQuery = CostruisciQuery()
     End If
     ' bQueryInProgress stays True through DoEvents, so events handled while the grid binds can see
     ' that a query is running.

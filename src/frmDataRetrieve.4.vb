@@ -219,6 +219,18 @@ Partial Public Class frmDataRetrieve
             ComputeTestReport()
         End If
     End Sub
+
+    ''' <summary>
+    ''' True while cmdPrint builds the report, which then goes to the default printer instead of
+    ''' the preview.
+    ''' </summary>
+    Private bPrintDirect As Boolean
+
+    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
+        bPrintDirect = True
+        cmdPreview_Click(sender, e)
+        bPrintDirect = False
+    End Sub
     ''' <summary>
     ''' Builds the per-test report. It works out paging from the job's test counts, picks the result
     ''' columns to print, loads the job's tests into dDataArray, fills the overall and per-bobbin
@@ -359,11 +371,11 @@ Partial Public Class frmDataRetrieve
                             iParamName(iParamCount) = "YOUNG"
                             iParamUdm(iParamCount) = "[cN/Tex]"
                             iParamNdx(iParamCount) = 11
-                        Case "Initial Modulus 1"
+                        Case "Initial Modulus I"
                             iParamName(iParamCount) = "INI 1"
                             iParamUdm(iParamCount) = "[cN/Tex]"
                             iParamNdx(iParamCount) = 12
-                        Case "Initial Modulus 2"
+                        Case "Initial Modulus II"
                             iParamName(iParamCount) = "INI 2"
                             iParamUdm(iParamCount) = "[cN/Tex]"
                             iParamNdx(iParamCount) = 13
@@ -522,7 +534,7 @@ Partial Public Class frmDataRetrieve
         iStart = 1
         MyPageNumber = 0
         PrintPreviewDialog2.Document = PrintDocument2
-        PrintPreviewDialog2.ShowDialog(Me)
+        If bPrintDirect Then PrintDocument2.Print() Else PrintPreviewDialog2.ShowDialog(Me)
 
     End Sub
     ''' <summary>

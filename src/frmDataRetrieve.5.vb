@@ -146,23 +146,23 @@ Partial Public Class frmDataRetrieve
                         Case "Secant Modulus - Force"
                             iParamName(iParamCount) = "SECM F"
                             iParamUdm(iParamCount) = "[cN/Tex?]"
-                            iParamNdx(iParamCount) = 9
+                            iParamNdx(iParamCount) = 10
                         Case "Secant Modulus - Elongation"
                             iParamName(iParamCount) = "SECM E"
                             iParamUdm(iParamCount) = "[cN/Tex?]"
-                            iParamNdx(iParamCount) = 10
+                            iParamNdx(iParamCount) = 11
                         Case "Young's Modulus"
                             iParamName(iParamCount) = "YOUNG"
                             iParamUdm(iParamCount) = "[cN/Tex]"
-                            iParamNdx(iParamCount) = 11
-                        Case "Initial Modulus 1"
+                            iParamNdx(iParamCount) = 13
+                        Case "Initial Modulus I"
                             iParamName(iParamCount) = "INI 1"
                             iParamUdm(iParamCount) = "[cN/Tex]"
-                            iParamNdx(iParamCount) = 12
-                        Case "Initial Modulus 2"
+                            iParamNdx(iParamCount) = 14
+                        Case "Initial Modulus II"
                             iParamName(iParamCount) = "INI 2"
                             iParamUdm(iParamCount) = "[cN/Tex]"
-                            iParamNdx(iParamCount) = 13
+                            iParamNdx(iParamCount) = 15
                         Case "Elongation at force"
                             iParamName(iParamCount) = "El@F"
                             iParamUdm(iParamCount) = "[" & udmEDesc(objJob.MELONGATIONUNIT) & "]"
@@ -390,7 +390,7 @@ Partial Public Class frmDataRetrieve
         ' The page counter is reset just before the document is attached, so each preview starts
         ' counting from zero.
         PrintPreviewDialog1.Document = PrintDocument1
-        PrintPreviewDialog1.ShowDialog(Me)
+        If bPrintDirect Then PrintDocument1.Print() Else PrintPreviewDialog1.ShowDialog(Me)
     End Sub
 
     ''' <summary>

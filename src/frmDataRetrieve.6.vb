@@ -108,7 +108,7 @@ Partial Public Class frmDataRetrieve
         ' sTmp1 then serves as the length unit for speed, initial length and elongation limits.
         sTmp1 = sTmp1.Replace("% ", "")
 
-        g.DrawString(objJob.NOMINALCOUNT.ToString & "/" & objJob.TWISTS.ToString & " " & udmTitDesc(objJob.MTENACITYUNIT), fnt2, Brushes.Black, 140, 85)
+        g.DrawString(objJob.NOMINALCOUNT.ToString & "/" & objJob.TWISTS.ToString & " " & udmTitDesc(objJob.MCOUNTUNIT), fnt2, Brushes.Black, 140, 85)
         g.DrawString(objJob.TESTSPEED.ToString & " " & sTmp1 & "/min", fnt2, Brushes.Black, 345, 85)
         g.DrawString(objJob.INITIALLENGTH.ToString & " " & sTmp1, fnt2, Brushes.Black, 555, 85)
         g.DrawString(objJob.PRETENSION.ToString & " " & udmPDesc(0), fnt2, Brushes.Black, 765, 85)

@@ -117,7 +117,7 @@ Partial Public Class frmDataRetrieve
         sTmp2 = sTmp2.Replace("% ", "")
 
 
-        PageToPrint.DrawString(objJob.NOMINALCOUNT.ToString & "/" & objJob.TWISTS.ToString & " " & udmTitDesc(objJob.MTENACITYUNIT), MyCharTitle1, Brushes.Black, 140, 85)
+        PageToPrint.DrawString(objJob.NOMINALCOUNT.ToString & "/" & objJob.TWISTS.ToString & " " & udmTitDesc(objJob.MCOUNTUNIT), MyCharTitle1, Brushes.Black, 140, 85)
         PageToPrint.DrawString(objJob.TESTSPEED.ToString & " " & sTmp2 & "/min", MyCharTitle1, Brushes.Black, 345, 85)
         PageToPrint.DrawString(objJob.INITIALLENGTH.ToString & " " & sTmp2, MyCharTitle1, Brushes.Black, 555, 85)
         PageToPrint.DrawString(objJob.PRETENSION.ToString & " " & udmPDesc(0), MyCharTitle1, Brushes.Black, 765, 85)

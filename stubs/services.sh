@@ -62,8 +62,18 @@ start_instrument() {
     cat "$run/instrument.log"; return 1
 }
 
+# The printer: a CUPS server with the cups-pdf queue "PDF" as default printer (Mono prints,
+# preview included, only to an installed printer). Printed pages land as PDF files in ~/PDF.
+start_printer() {
+    pgrep -x cupsd >/dev/null || cupsd
+    for i in $(seq 1 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.1; done
+    lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+    lpadmin -d PDF
+}
+
 services_up() {
     start_sql_server
     start_serial_line
     start_instrument
+    start_printer
 }
