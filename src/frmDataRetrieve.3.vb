@@ -211,6 +211,14 @@ Partial Public Class frmDataRetrieve
 
     ' Labels are set before the unit combos and lists are filled.
     ObjGlobalization.SetControlsAttribute(Me)
+    ' Mono's preview dialog only logs "do print here" from its print button, the first of its
+    ' ToolBar: here it prints the previewed report as Print does, as on .NET, whose dialog has no
+    ' ToolBar.
+    For Each dlg As PrintPreviewDialog In {PrintPreviewDialog1, PrintPreviewDialog2}
+      For Each c As Control In dlg.Controls
+        If TypeOf c Is ToolBar Then AddHandler CType(c, ToolBar).ButtonClick, Sub(s, a) If CType(s, ToolBar).Buttons.IndexOf(a.Button) = 0 Then cmdPrint_Click(s, a)
+      Next
+    Next
     ' Settaggio del form
     '   centrale
     ImpostaVisualePerRetrieveMode()

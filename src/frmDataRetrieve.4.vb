@@ -534,7 +534,8 @@ Partial Public Class frmDataRetrieve
         iStart = 1
         MyPageNumber = 0
         PrintPreviewDialog2.Document = PrintDocument2
-        If bPrintDirect Then PrintDocument2.Print() Else PrintPreviewDialog2.ShowDialog(Me)
+        ' A preview leaves Mono's preview controller on the document, so Print sets the standard one.
+        If bPrintDirect Then PrintDocument2.PrintController = New Printing.StandardPrintController : PrintDocument2.Print() Else PrintPreviewDialog2.ShowDialog(Me)
 
     End Sub
     ''' <summary>

@@ -390,7 +390,8 @@ Partial Public Class frmDataRetrieve
         ' The page counter is reset just before the document is attached, so each preview starts
         ' counting from zero.
         PrintPreviewDialog1.Document = PrintDocument1
-        If bPrintDirect Then PrintDocument1.Print() Else PrintPreviewDialog1.ShowDialog(Me)
+        ' A preview leaves Mono's preview controller on the document, so Print sets the standard one.
+        If bPrintDirect Then PrintDocument1.PrintController = New Printing.StandardPrintController : PrintDocument1.Print() Else PrintPreviewDialog1.ShowDialog(Me)
     End Sub
 
     ''' <summary>
