@@ -15,7 +15,6 @@ Public Class StartTests
     Public Sub TheProgramOpensItsMainWindow()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TensoTester.exe")
         Dim info As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)}
-        info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim program As Process = Process.Start(info)
         Try
             Dim seen As Boolean = False
@@ -24,6 +23,10 @@ Public Class StartTests
                 Threading.Thread.Sleep(500)
             Next
             Assert.True(seen, "the main window did not open")
+            ' With the stand-ins up, Load opens MainConnection and Shown finds the serial port.
+            Threading.Thread.Sleep(3000)
+            Assert.False(WindowExists("^Database connection error$"))
+            Assert.False(WindowExists("^Serial port error$"))
             Assert.False(program.HasExited)
         Finally
             If Not program.HasExited Then program.Kill()

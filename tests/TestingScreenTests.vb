@@ -1,0 +1,125 @@
+Imports System.Reflection
+
+''' <summary>
+''' The testing screen as a user drives it, and a job run through its consumer on the instrument
+''' stand-in, against the database stand-in.
+''' </summary>
+<Collection("serial line")>
+Public Class TestingScreenTests
+
+    Public Sub New()
+        If MainConnection.State <> ConnectionState.Open Then OpenMainConnection(objParam.MainConnection)
+    End Sub
+
+    Private Shared Function Part(ByVal f As Form, ByVal name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    ''' <summary>A click on a control that has no PerformClick (the picture-box buttons).</summary>
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A queued job in JobTemp, JobQueue and TestTemp, as frmNewJob saves one.</summary>
+    Private Shared Function QueuedJob(ByVal status As Integer, ByVal tests As Integer) As Integer
+        Dim job As New clsJob
+        job.ActiveConnection = MainConnection
+        job.IsTemporary = True
+        job.ARTICLE = "QUEUED " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        job.JOBDATE = Now
+        job.TESTNUM = 1
+        job.TESTWITHIN = tests
+        job.TESTSPEED = 5000
+        job.INITIALLENGTH = 500
+        job.NOMINALCOUNT = "20"
+        job.Insert()
+        job.GetMaxKey()
+        Dim queue As New clsJobQueue
+        queue.ActiveConnection = MainConnection
+        queue.IDJOB = job.IDJOB
+        queue.JOBDATE = Now
+        queue.JOBSTATUS = status
+        queue.Insert()
+        For i As Integer = 1 To tests
+            Dim test As New clsTest
+            test.ActiveConnection = MainConnection
+            test.IsTemporary = True
+            test.IDJOB = job.IDJOB
+            test.TESTNUM = 1
+            test.TESTWITHIN = i
+            test.MACHINENAME = ""
+            test.FECURVE = New Byte() {0, 0}
+            test.BTIME_MS = -1
+            test.Insert()
+        Next
+        Return job.IDJOB
+    End Function
+
+    <Fact>
+    Public Sub TheScreenShowsTheQueueRotatesItsGraphsAndCloses()
+        Dim paused As Integer = QueuedJob(3, 1)
+        Dim f As New frmTesting
+        f.Show()
+        Application.DoEvents()
+        f.cmbJobQueue.SelectedValue = paused
+        Assert.Equal("RESUME", Part(f, "cmdJob3").Text)
+
+        Dim before As Drawing.Point = f.MainGraph.Location
+        CType(Part(f, "cmdJob9"), Button).PerformClick()
+        Assert.NotEqual(before, f.MainGraph.Location)
+
+        Click(Part(f, "cmdClose"))
+        Assert.True(f.IsDisposed)
+        ClearTempTables()
+    End Sub
+
+    <Fact>
+    Public Sub AMessageBoxReturnsTheTagOfThePressedButton()
+        Dim box As New frmMsgBox
+        box.mboxFormText = "Delete"
+        box.mboxMsgText = "Delete the job?"
+        box.mboxIcon = frmMsgBox.IconType.iQuestion
+        box.mboxCmd1Text = "Yes"
+        box.mboxCmd2Text = "No"
+        box.mboxCmd3Text = ""
+        box.mboxCmd1Tag = "Yes"
+        box.mboxCmd2Tag = "No"
+        box.mboxCmd3Tag = ""
+        box.Show()
+        Application.DoEvents()
+        box.cmd2.PerformClick()
+        Assert.Equal("No", box.mboxRetVal)
+    End Sub
+
+    <Fact>
+    Public Sub StartRunsTheQueuedJobAndStoresItsTests()
+        Dim lastJob As Integer = objParam.LastJob
+        Dim queued As Integer = QueuedJob(E_JobStatus.JOB_PENDING, 2)
+        Dim f As New frmTesting
+        f.Show()
+        Application.DoEvents()
+        f.cmbJobQueue.SelectedValue = queued
+        Assert.Equal("START", Part(f, "cmdJob3").Text)
+        CType(Part(f, "cmdJob3"), Button).PerformClick()
+
+        Dim deadline As Date = Now.AddSeconds(60)
+        While objParam.LastJob = lastJob AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Dim stored As Integer = objParam.LastJob
+        Assert.NotEqual(lastJob, stored)
+        ' The consumer's completion goes on redrawing the stored job on MainConnection.
+        deadline = Now.AddSeconds(3)
+        While Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal(2, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM Test WHERE BTIME_MS > 0 AND BFORCE_GF > 0 AND IDJOB = " & stored)))
+        Assert.True(CType(DatabaseTests.Scalar("SELECT FECURVE FROM Test WHERE IDJOB = " & stored), Byte()).Length > 100)
+        Assert.Equal(0, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM JobQueue WHERE IDJOB = " & queued)))
+        Assert.Equal(0, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM TestTemp WHERE IDJOB = " & queued)))
+        Click(Part(f, "cmdClose"))
+    End Sub
+
+End Class
