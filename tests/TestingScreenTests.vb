@@ -64,6 +64,18 @@ Public Class TestingScreenTests
         f.cmbJobQueue.SelectedValue = paused
         Assert.Equal("RESUME", Part(f, "cmdJob3").Text)
 
+        ' The graphs' menus come from the screen's own builders.
+        For Each graph As ZedGraph.ZedGraphControl In {f.MainGraph, f.SideGraph3}
+            graph.ContextMenuStrip.Show(graph, New Drawing.Point(20, 20))
+            Application.DoEvents()
+            Dim items As New List(Of String)
+            For Each item As ToolStripItem In graph.ContextMenuStrip.Items
+                items.Add(item.Text)
+            Next
+            Assert.Contains(If(graph Is f.MainGraph, "Show groupped by bobbin", "No Zoom"), items)
+            graph.ContextMenuStrip.Close()
+        Next
+
         Dim before As Drawing.Point = f.MainGraph.Location
         CType(Part(f, "cmdJob9"), Button).PerformClick()
         Assert.NotEqual(before, f.MainGraph.Location)
