@@ -165,7 +165,7 @@ Public Class Engine
                 If Not pp.HasDefault Then Throw New SqlError(201, "Procedure or function '" & p.Name & "' expects parameter '@" & pp.Name & "', which was not supplied.") With {.Procedure = p.Name}
                 v = pp.DefaultValue
             End If
-            values("@" & pp.Name) = ConvertTo(v, pp.SqlType, "@" & pp.Name)
+            values("@" & pp.Name) = ConvertTo(v, pp.SqlType)
         Next
         Try
             Return Execute(p.Body, values, state)
@@ -176,7 +176,7 @@ Public Class Engine
     End Function
 
     ''' <summary>A value converted as SQL Server converts it into a parameter of that type.</summary>
-    Private Shared Function ConvertTo(ByVal v As Object, ByVal sqlType As String, ByVal what As String) As Object
+    Private Shared Function ConvertTo(ByVal v As Object, ByVal sqlType As String) As Object
         If v Is Nothing OrElse IsDBNull(v) Then Return DBNull.Value
         Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
         Try
@@ -385,7 +385,7 @@ Public Class Engine
             Next
             If sqlType Is Nothing OrElse TypeOf_(sqlType) = ColumnType.Text OrElse TypeOf_(sqlType) = ColumnType.Binary OrElse TypeOf_(sqlType) = ColumnType.DateTime Then Continue For
             Try
-                values(p) = ConvertTo(v, sqlType, p)
+                values(p) = ConvertTo(v, sqlType)
             Catch ex As SqlError
                 Throw New SqlError(245, "Conversion failed when converting the nvarchar value '" & CStr(v) & "' to data type " & sqlType & ".")
             End Try
