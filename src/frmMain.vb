@@ -12,6 +12,9 @@ Public Class frmMain
             .mboxCmd1Text = "TASTO 1"
             .mboxCmd2Text = "TASTO 2"
             .mboxCmd3Text = "TASTO 3"
+            .mboxCmd1Tag = "TASTO 1"
+            .mboxCmd2Tag = "TASTO 2"
+            .mboxCmd3Tag = "TASTO 3"
             .mboxIcon = frmMsgBox.IconType.iError
             .mboxMsgText = "After Visual Basic students learn all about loops and conditional statements and subroutines, one of the next things that they often ask about is, ""How do I add a bitmap, a wav file, a custom cursor or some other special effect?"" One answer is resource files. When you add a resource file to your project, it's integrated directly in for maximum execution speed and minimum hassle packaging and deploying your application."
             .ShowDialog()
