@@ -26,7 +26,11 @@ Public Class clsTTSComm
     Private Sub PollReceived()
         Try
             While IsOpen
-                If BytesToRead >= ReceivedBytesThreshold Then RaiseEvent DataReceived(Me, Nothing) Else Thread.Sleep(5)
+                If BytesToRead >= ReceivedBytesThreshold Then
+                    RaiseEvent DataReceived(Me, Nothing)
+                Else
+                    Thread.Sleep(5)
+                End If
             End While
         Catch ex As Exception
             ' The port was closed between the check and the read.

@@ -17,8 +17,14 @@ Public Class clsParametri
         ' Mono's RefreshSection does nothing and keeps the configuration it read first. Dropping it
         ' makes the next read load the saved file, as RefreshSection does on .NET (where the field
         ' is not found and nothing happens).
-        Dim cs As Object = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
-        cs?.GetType.GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(cs, Nothing)
+        Dim csField As Reflection.FieldInfo = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        If csField IsNot Nothing Then
+            Dim cs As Object = csField.GetValue(Nothing)
+            If cs IsNot Nothing Then
+                Dim cfgField As Reflection.FieldInfo = cs.GetType.GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If cfgField IsNot Nothing Then cfgField.SetValue(cs, Nothing)
+            End If
+        End If
     End Sub
 
     Public Property MainConnection() As String

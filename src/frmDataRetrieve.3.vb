@@ -206,6 +206,12 @@ Partial Public Class frmDataRetrieve
   Private Sub frmDataRetrieve_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     Me.Dispose()
   End Sub
+  ''' <summary>The ToolBar of Mono's preview dialog: see frmDataRetrieve_Load.</summary>
+  Private Sub PreviewToolBar_ButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+    If CType(sender, ToolBar).Buttons.IndexOf(e.Button) = 0 Then
+      cmdPrint_Click(sender, e)
+    End If
+  End Sub
   Private Sub frmDataRetrieve_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Dim li As Integer
 
@@ -216,7 +222,7 @@ Partial Public Class frmDataRetrieve
     ' ToolBar.
     For Each dlg As PrintPreviewDialog In {PrintPreviewDialog1, PrintPreviewDialog2}
       For Each c As Control In dlg.Controls
-        If TypeOf c Is ToolBar Then AddHandler CType(c, ToolBar).ButtonClick, Sub(s, a) If CType(s, ToolBar).Buttons.IndexOf(a.Button) = 0 Then cmdPrint_Click(s, a)
+        If TypeOf c Is ToolBar Then AddHandler CType(c, ToolBar).ButtonClick, AddressOf PreviewToolBar_ButtonClick
       Next
     Next
     ' Settaggio del form

@@ -234,7 +234,8 @@ Partial Public Class frmDataRetrieve
     ''' <summary>
     ''' Builds the per-test report. It works out paging from the job's test counts, picks the result
     ''' columns to print, loads the job's tests into dDataArray, fills the overall and per-bobbin
-    ''' statistics, then opens the print preview.
+    ''' statistics, then opens the print preview, or, when Print was pressed, prints directly to the
+    ''' default printer.
     ''' </summary>
     Private Sub ComputeTestReport()
         Dim dDataAdapter As SqlClient.SqlDataAdapter
@@ -535,7 +536,12 @@ Partial Public Class frmDataRetrieve
         MyPageNumber = 0
         PrintPreviewDialog2.Document = PrintDocument2
         ' A preview leaves Mono's preview controller on the document, so Print sets the standard one.
-        If bPrintDirect Then PrintDocument2.PrintController = New Printing.StandardPrintController : PrintDocument2.Print() Else PrintPreviewDialog2.ShowDialog(Me)
+        If bPrintDirect Then
+            PrintDocument2.PrintController = New Printing.StandardPrintController
+            PrintDocument2.Print()
+        Else
+            PrintPreviewDialog2.ShowDialog(Me)
+        End If
 
     End Sub
     ''' <summary>

@@ -388,10 +388,16 @@ Partial Public Class frmDataRetrieve
         MyPageNumber = 0
 
         ' The page counter is reset just before the document is attached, so each preview starts
-        ' counting from zero.
+        ' counting from zero. Preview shows the report on screen; Print prints it directly to the
+        ' default printer.
         PrintPreviewDialog1.Document = PrintDocument1
         ' A preview leaves Mono's preview controller on the document, so Print sets the standard one.
-        If bPrintDirect Then PrintDocument1.PrintController = New Printing.StandardPrintController : PrintDocument1.Print() Else PrintPreviewDialog1.ShowDialog(Me)
+        If bPrintDirect Then
+            PrintDocument1.PrintController = New Printing.StandardPrintController
+            PrintDocument1.Print()
+        Else
+            PrintPreviewDialog1.ShowDialog(Me)
+        End If
     End Sub
 
     ''' <summary>

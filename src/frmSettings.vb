@@ -44,23 +44,29 @@ Public Class frmSettings
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
-        If cmbLanguage.SelectedIndex >= 0 Then
-            Dim row As DataRow = tbLang.Rows(cmbLanguage.SelectedIndex)
-            objParam.IdLanguage = CInt(row(0))
-            objParam.CodLanguage = row(1).ToString
-            objParam.DesLanguage = row(2).ToString
-        End If
-        objParam.KeepJob = IIf(ckbKeepJob.Checked, "Y", "N")
-        objParam.ClampDelay = nudClampDelay.Value
-        objParam.Elongation = nudElongation.Value
-        objParam.CellForce = nudCellForce.Value
+        With objParam
+            If cmbLanguage.SelectedIndex >= 0 Then
+                Dim row As DataRow = tbLang.Rows(cmbLanguage.SelectedIndex)
+                .IdLanguage = CInt(row(0))
+                .CodLanguage = row(1).ToString
+                .DesLanguage = row(2).ToString
+            End If
+            If ckbKeepJob.Checked Then
+                .KeepJob = "Y"
+            Else
+                .KeepJob = "N"
+            End If
+            .ClampDelay = nudClampDelay.Value
+            .Elongation = nudElongation.Value
+            .CellForce = nudCellForce.Value
 
-        ' With no port listed the configured one is kept.
-        If cmbSerialPort.SelectedIndex >= 0 Then objParam.SerialPort = cmbSerialPort.Text
-        objParam.BaudRate = CInt(cmbBaudRate.Text)
-        objParam.PCAddress = nudPCAddress.Value
-        objParam.DevAddress = nudDevAddress.Value
-        objParam.ComTimeout = nudComTimeout.Value
+            ' With no port listed the configured one is kept.
+            If cmbSerialPort.SelectedIndex >= 0 Then .SerialPort = cmbSerialPort.Text
+            .BaudRate = CInt(cmbBaudRate.Text)
+            .PCAddress = nudPCAddress.Value
+            .DevAddress = nudDevAddress.Value
+            .ComTimeout = nudComTimeout.Value
+        End With
 
         ' A new connection string is applied at once, so that Test and Data retrieval see the new
         ' state. A failure is reported as frmMain_Load reports it.
