@@ -6,27 +6,12 @@ Public Class DataRetrieveTests
     End Sub
 
     Private Shared Function StoredJob(ByVal article As String, ByVal forces() As Double) As Integer
-        Dim job As New clsJob
-        job.ActiveConnection = MainConnection
-        job.ARTICLE = article
-        job.JOBDATE = Now
-        job.TESTNUM = 1
-        job.TESTWITHIN = forces.Length
-        job.MFORCEUNIT = Udm_Force.gf
-        job.INITIALLENGTH = 500
-        job.Insert()
-        job.GetMaxKey()
+        Dim job As clsJob = NewJob(False, article, forces.Length)
         For i As Integer = 0 To forces.Length - 1
-            Dim test As New clsTest
-            test.ActiveConnection = MainConnection
-            test.IDJOB = job.IDJOB
-            test.TESTNUM = 1
-            test.TESTWITHIN = i + 1
-            test.MACHINENAME = ""
-            test.FECURVE = New Byte() {0, 0}
-            test.BTIME_MS = 1000
-            test.BFORCE_GF = forces(i)
-            test.Insert()
+            With NewTest(False, job.IDJOB, i + 1, 1000)
+                .BFORCE_GF = forces(i)
+                .Insert()
+            End With
         Next
         Return job.IDJOB
     End Function
@@ -47,7 +32,7 @@ Public Class DataRetrieveTests
         Application.DoEvents()
         f.DtpStart.Value = Now.AddDays(-1)
         Dim grid As DataGridView = Retrieve(f, "RET-" & tag)
-        Assert.Equal(1, grid.Rows.Count - If(grid.AllowUserToAddRows, 1, 0))
+        Assert.Equal(1, grid.Rows.Count)
         Assert.Equal(wanted, CInt(grid.Rows(0).Cells(0).Value))
 
         ' A Sample ID that is not a number fails in SQL, as SQL Server makes it fail, and the

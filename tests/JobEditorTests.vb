@@ -19,6 +19,19 @@ Public Class JobEditorTests
         Return table.Rows.Add(values)
     End Function
 
+    ''' <summary>
+    ''' The state of an item's row in a print grid, whose column 2 holds the item index and column 3
+    ''' the state (0 unchecked, 1 checked, 2 separator). The row must be there.
+    ''' </summary>
+    Private Shared Function PrintState(ByVal grid As DataGridView, ByVal item As Integer) As Integer
+        Dim found As DataGridViewRow = Nothing
+        For Each r As DataGridViewRow In grid.Rows
+            If CInt(r.Cells(2).Value) = item Then found = r
+        Next
+        Assert.NotNull(found)
+        Return CInt(found.Cells(3).Value)
+    End Function
+
     <Fact>
     Public Sub SaveKeepsANewProgramInItsRow()
         ProgramName = "PROG-NEW"
@@ -46,14 +59,10 @@ Public Class JobEditorTests
         f.ProgramRow.PRTN_BFORCE = False
         f.Show()
         Application.DoEvents()
-        ' Column 2 holds the item index, column 3 its state (0 unchecked, 1 checked, 2 separator).
-        For Each r As DataGridViewRow In f.dgPrintGraph.Rows
-            If CInt(r.Cells(2).Value) = 24 Then Assert.Equal(1, CInt(r.Cells(3).Value))
-            If CInt(r.Cells(2).Value) = 20 Then Assert.Equal(0, CInt(r.Cells(3).Value))
-        Next
-        For Each r As DataGridViewRow In f.dgPrintNum.Rows
-            Assert.NotEqual(1, CInt(r.Cells(3).Value))
-        Next
+        ' Item 24 is the bobbin histogram, 20 the bobbin spot graph and 6 the breaking force.
+        Assert.Equal(1, PrintState(f.dgPrintGraph, 24))
+        Assert.Equal(0, PrintState(f.dgPrintGraph, 20))
+        Assert.Equal(0, PrintState(f.dgPrintNum, 6))
         f.Close()
     End Sub
 
@@ -78,8 +87,8 @@ Public Class JobEditorTests
         queue.GetData()
         Assert.True(queue.pFound)
         Assert.Equal(CInt(E_JobStatus.JOB_EXECUTING), queue.JOBSTATUS)
-        Assert.Equal(article, DatabaseTests.Scalar("SELECT ARTICLE FROM JobTemp WHERE IDJOB = " & NextJobToRun))
-        Assert.Equal(6, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM TestTemp WHERE BTIME_MS = -1 AND IDJOB = " & NextJobToRun)))
+        Assert.Equal(article, Scalar("SELECT ARTICLE FROM JobTemp WHERE IDJOB = @p0", NextJobToRun))
+        Assert.Equal(6, CInt(Scalar("SELECT COUNT(*) FROM TestTemp WHERE BTIME_MS = -1 AND IDJOB = @p0", NextJobToRun)))
         ClearTempTables()
     End Sub
 

@@ -16,43 +16,30 @@ Public Class TestingScreenTests
     End Function
 
     ''' <summary>A click on a control that has no PerformClick (the picture-box buttons).</summary>
-    Private Shared Sub Click(ByVal c As Control)
+    Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>A queued job in JobTemp, JobQueue and TestTemp, as frmNewJob saves one.</summary>
     Private Shared Function QueuedJob(ByVal status As Integer, ByVal tests As Integer) As Integer
-        Dim job As New clsJob
-        job.ActiveConnection = MainConnection
-        job.IsTemporary = True
-        job.ARTICLE = "QUEUED " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        job.JOBDATE = Now
-        job.TESTNUM = 1
-        job.TESTWITHIN = tests
-        job.TESTSPEED = 5000
-        job.INITIALLENGTH = 500
-        job.NOMINALCOUNT = "20"
-        job.Insert()
-        job.GetMaxKey()
-        Dim queue As New clsJobQueue
-        queue.ActiveConnection = MainConnection
-        queue.IDJOB = job.IDJOB
-        queue.JOBDATE = Now
-        queue.JOBSTATUS = status
-        queue.Insert()
+        Dim job As clsJob = NewJob(True, "QUEUED " & Guid.NewGuid.ToString("N").Substring(0, 6), tests)
+        NewQueueEntry(job.IDJOB, status)
         For i As Integer = 1 To tests
-            Dim test As New clsTest
-            test.ActiveConnection = MainConnection
-            test.IsTemporary = True
-            test.IDJOB = job.IDJOB
-            test.TESTNUM = 1
-            test.TESTWITHIN = i
-            test.MACHINENAME = ""
-            test.FECURVE = New Byte() {0, 0}
-            test.BTIME_MS = -1
-            test.Insert()
+            NewTest(True, job.IDJOB, i, -1).Insert()
         Next
         Return job.IDJOB
+    End Function
+
+    ''' <summary>The items of a graph's context menu, opened as a right click opens it.</summary>
+    Private Shared Function MenuItems(ByVal graph As ZedGraph.ZedGraphControl) As List(Of String)
+        Dim items As New List(Of String)
+        graph.ContextMenuStrip.Show(graph, New Drawing.Point(20, 20))
+        Application.DoEvents()
+        For Each item As ToolStripItem In graph.ContextMenuStrip.Items
+            items.Add(item.Text)
+        Next
+        graph.ContextMenuStrip.Close()
+        Return items
     End Function
 
     <Fact>
@@ -65,16 +52,8 @@ Public Class TestingScreenTests
         Assert.Equal("RESUME", Part(f, "cmdJob3").Text)
 
         ' The graphs' menus come from the screen's own builders.
-        For Each graph As ZedGraph.ZedGraphControl In {f.MainGraph, f.SideGraph3}
-            graph.ContextMenuStrip.Show(graph, New Drawing.Point(20, 20))
-            Application.DoEvents()
-            Dim items As New List(Of String)
-            For Each item As ToolStripItem In graph.ContextMenuStrip.Items
-                items.Add(item.Text)
-            Next
-            Assert.Contains(If(graph Is f.MainGraph, "Show groupped by bobbin", "No Zoom"), items)
-            graph.ContextMenuStrip.Close()
-        Next
+        Assert.Contains("Show groupped by bobbin", MenuItems(f.MainGraph))
+        Assert.Contains("No Zoom", MenuItems(f.SideGraph3))
 
         Dim before As Drawing.Point = f.MainGraph.Location
         CType(Part(f, "cmdJob9"), Button).PerformClick()
@@ -127,10 +106,10 @@ Public Class TestingScreenTests
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         End While
-        Assert.Equal(2, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM Test WHERE BTIME_MS > 0 AND BFORCE_GF > 0 AND IDJOB = " & stored)))
-        Assert.True(CType(DatabaseTests.Scalar("SELECT FECURVE FROM Test WHERE IDJOB = " & stored), Byte()).Length > 100)
-        Assert.Equal(0, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM JobQueue WHERE IDJOB = " & queued)))
-        Assert.Equal(0, CInt(DatabaseTests.Scalar("SELECT COUNT(*) FROM TestTemp WHERE IDJOB = " & queued)))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Test WHERE BTIME_MS > 0 AND BFORCE_GF > 0 AND IDJOB = @p0", stored)))
+        Assert.True(CType(Scalar("SELECT FECURVE FROM Test WHERE IDJOB = @p0", stored), Byte()).Length > 100)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JobQueue WHERE IDJOB = @p0", queued)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TestTemp WHERE IDJOB = @p0", queued)))
         Click(Part(f, "cmdClose"))
     End Sub
 
