@@ -44,10 +44,12 @@ Partial Public Class frmDataRetrieve
         If bRunning Then bQueryChanged = True
     End Sub
     Private Sub DataGridView1_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
-        ' Selection events fired while a query is in progress are ignored.
+        ' Selection events fired while a query is in progress, or while no row is selected (the grid
+        ' clears its selection before it selects a clicked row), are ignored.
         If bQueryInProgress Then Exit Sub
+        If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
         Dim m_IdJob As Integer
-        ' Cell 0 holds the job id. With no row selected, SelectedRows(0) throws.
+        ' Cell 0 holds the job id.
         m_IdJob = DataGridView1.SelectedRows(0).Cells(0).Value
         objJob.ActiveConnection = MainConnection
         objJob.IDJOB = m_IdJob

@@ -47,12 +47,17 @@ Public Class DataRetrieveTests
     <Fact>
     Public Sub PrintComputesTheTestReportStatistics()
         Dim tag As String = Guid.NewGuid.ToString("N").Substring(0, 8)
-        StoredJob("REPORT-" & tag, {100, 110, 120})
+        StoredJob("REPORT-" & tag & "-A", {50})
+        StoredJob("REPORT-" & tag & "-B", {100, 110, 120})
         Dim f As New frmDataRetrieve
         f.Show()
         Application.DoEvents()
         f.DtpStart.Value = Now.AddDays(-1)
-        Retrieve(f, "REPORT-" & tag).Rows(0).Selected = True
+        ' One job's row, then another's, chosen as a click chooses them: the grid clears its
+        ' selection before it selects the new row, and the report is of the job chosen last.
+        Dim grid As DataGridView = Retrieve(f, "REPORT-" & tag)
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        grid.CurrentCell = grid.Rows(1).Cells(0)
         f.cmdPrint.PerformClick()
         Dim report(,) As String = CType(GetType(frmDataRetrieve).GetField("dDataArray", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), String(,))
         ' Rows 7 to 12 hold min, average, max, CV, Q95 and Q99; column 4 is the force in gf.
