@@ -466,7 +466,7 @@ Partial Public Class frmTesting
         ' Whole minutes come from integer division and the seconds are rounded. For example, 125 s
         ' shows "2 min 5 sec". Exactly 60 s stays in the seconds branch.
         If Time > 60 Then
-            sCunt = sCunt & "Finished in >>> " & (Time \ 60).ToString & " min " & CInt(Time Mod 60).ToString & " sec"
+            sCunt = sCunt & "Finished in >>> " & (CInt(Time) \ 60).ToString & " min " & (CInt(Time) Mod 60).ToString & " sec"
         Else
             sCunt = sCunt & "Finished in >>> " & CInt(Time).ToString & " sec"
         End If
