@@ -553,12 +553,12 @@ Module TensoModule
         udmTit(Udm_Title.Ts, Udm_Title.dTex) = 344.5
         udmTit(Udm_Title.Ts, Udm_Title.Den) = 310.0
         udmTit(Udm_Title.Ts, Udm_Title.Nm) = 0.03444819164217974
-        udmTit(Udm_Title.Ts, Udm_Title.Nec) = 0.000005833318750036458
+        udmTit(Udm_Title.Ts, Udm_Title.Nec) = 0.05833318750036458
         udmTit(Udm_Title.Ts, Udm_Title.Nel) = 0.020833333333333332
         udmTit(Udm_Title.Ts, Udm_Title.Nw) = 0.03888886728396262
         udmTit(Udm_Title.Ts, Udm_Title.Ts) = 1
-        udmTit(Udm_Title.Ts, Udm_Title.Ug) = 1
-        udmTit(Udm_Title.Ts, Udm_Title.Gy) = 1
+        udmTit(Udm_Title.Ts, Udm_Title.Ug) = 875.03
+        udmTit(Udm_Title.Ts, Udm_Title.Gy) = 0.48617
         udmTitInv(Udm_Title.Ts, Udm_Title.Tex) = False
         udmTitInv(Udm_Title.Ts, Udm_Title.dTex) = False
         udmTitInv(Udm_Title.Ts, Udm_Title.Den) = False
@@ -578,7 +578,7 @@ Module TensoModule
         udmTit(Udm_Title.Ug, Udm_Title.Nec) = 6.666666666666667E-05
         udmTit(Udm_Title.Ug, Udm_Title.Nel) = 2.380952380952381E-05
         udmTit(Udm_Title.Ug, Udm_Title.Nw) = 4.4444444444444447E-05
-        udmTit(Udm_Title.Ug, Udm_Title.Ts) = 1
+        udmTit(Udm_Title.Ug, Udm_Title.Ts) = 0.0011429134
         udmTit(Udm_Title.Ug, Udm_Title.Ug) = 1
         udmTit(Udm_Title.Ug, Udm_Title.Gy) = 0.000555123792605751
         udmTitInv(Udm_Title.Ug, Udm_Title.Tex) = False
@@ -599,7 +599,7 @@ Module TensoModule
         udmTit(Udm_Title.Gy, Udm_Title.Nec) = 0.12004801920768307
         udmTit(Udm_Title.Gy, Udm_Title.Nel) = 0.042863266180882986
         udmTit(Udm_Title.Gy, Udm_Title.Nw) = 0.08
-        udmTit(Udm_Title.Gy, Udm_Title.Ts) = 1
+        udmTit(Udm_Title.Gy, Udm_Title.Ts) = 2.0571
         udmTit(Udm_Title.Gy, Udm_Title.Ug) = 1801.4
         udmTit(Udm_Title.Gy, Udm_Title.Gy) = 1
         udmTitInv(Udm_Title.Gy, Udm_Title.Tex) = False

@@ -13,6 +13,16 @@ Public Class ModuleTests
     End Sub
 
     <Fact>
+    Public Sub CountsInTsConvertAsTheirTexEquivalent()
+        ConvPrepare()
+        Dim tex As Double = CnTitolo(Udm_Title.Ts, Udm_Title.Tex, 2)
+        For Each u As Udm_Title In New Udm_Title() {Udm_Title.Nec, Udm_Title.Ug, Udm_Title.Gy}
+            Assert.InRange(CnTitolo(Udm_Title.Ts, u, 2) / CnTitolo(Udm_Title.Tex, u, tex), 0.999, 1.001)
+            Assert.InRange(CnTitolo(u, Udm_Title.Ts, CnTitolo(Udm_Title.Tex, u, tex)), 1.998, 2.002)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ChecksumSkipsTheCommandByte()
         Dim frame(13) As Byte
         Assert.Equal(CByte(1), Compute_Checksum(frame))
