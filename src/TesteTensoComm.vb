@@ -430,6 +430,7 @@ Public Class clsTTSCommand
                         TimeoutCounter = 0        ' ( Timoeut Handler ).
                         Throw New Exception("HELP64T")
                     End If
+                    Continue Do
                 Else
                     ' DirtyData and any other read failure end the test at once with the same
                     ' message.
@@ -530,7 +531,7 @@ Public Class clsTTSCommand
 
         ' Replaces the hex of the last reply, left here by ReadPortQueue, with the collected data.
         HxString = ""
-        For i = 0 To TxCount - 1
+        For i = 0 To TxCount
             HxString = HxString & Format(TxAnswer(i), "000") & " "
         Next
 

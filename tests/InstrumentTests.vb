@@ -37,6 +37,35 @@ Public Class InstrumentTests
         Assert.Equal(65535, a(4) + 256 * a(5))
     End Sub
 
+    ''' <summary>
+    ''' A frame as the reader queues it, holding bytes from position first on: byte 3 is a reply's
+    ''' status and four 255 from byte 0 mark a timeout.
+    ''' </summary>
+    Private Shared Sub Queue(ByVal first As Integer, ByVal ParamArray bytes() As Byte)
+        Dim frame As New clsTTSByteArrQueue.ByteArray
+        bytes.CopyTo(frame.bArray, first)
+        gBigQueue.ConEnqueue(frame)
+    End Sub
+
+    <Fact>
+    Public Sub ATimeoutDuringATestWaitsForTheNextFrame()
+        ' The test's frames are queued here; the instrument's one answer to command 18 is left
+        ' unread.
+        reader.SuspendThread()
+        gBigQueue.Clear()
+        Queue(3, 13)
+        Queue(3, 8, 1, 2, 3, 4, 5, 6)
+        Queue(0, 255, 255, 255, 255)
+        Queue(3, 9, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20)
+        Queue(3, 10)
+        Dim cmd As New clsTTSCommand
+        cmd.TT_RunTest(18)
+        Assert.False(cmd.TT_Repeat)
+        Assert.Equal(16, cmd.TT_AnswerCount)
+        Assert.Equal(CByte(11), cmd.TT_Answer(6))
+        Assert.EndsWith("020 ", cmd.TT_HexAnswer)
+    End Sub
+
     <Fact>
     Public Sub ASoftErrorIsReportedAndTheRepeatedCommandIsAnswered()
         File.WriteAllText(Environment.GetEnvironmentVariable("INSTRUMENT_CONTROL"), "100:40")
