@@ -116,7 +116,7 @@ Public Class clsCommunication
             ' Keeps the form responsive during the wait. UI event handlers can run inside this
             ' loop.
             Application.DoEvents()
-            If DateAndTime.Timer - StartTime > TT_TimeOut Then '---- Elapsed time > Time out ?
+            If (DateAndTime.Timer - StartTime + 86400) Mod 86400 > TT_TimeOut Then '---- Elapsed time > Time out ?
                 If Me.BytesToRead = 0 Then
                     eS = "Help017A" ' No answer
                     Return eS
@@ -170,8 +170,8 @@ Public Class clsCommunication
         TxString = TxString + RX_Word(5).ToString + " "
         TxString = TxString + "Status: " + RX_Word(7).ToString + " "
         ' 16-bit values are little-endian: byte 8 = 52 and byte 9 = 18 give 18 * 256 + 52 = 4660.
-        TxString = TxString + (RX_Word(9) * 256 + RX_Word(8)).ToString
-        TxString = TxString + (RX_Word(11) * 256 + RX_Word(10)).ToString
+        TxString = TxString + (RX_Word(9) * 256 + RX_Word(8)).ToString + " "
+        TxString = TxString + (RX_Word(11) * 256 + RX_Word(10)).ToString + " "
         TxString = TxString + (RX_Word(13) * 256 + RX_Word(12)).ToString
     End Sub
     Sub TT_PortSpeed(iSpeed As Integer)
