@@ -44,6 +44,7 @@ Public Class clsDisplayRes
         Try
             DisplayResItem = DisplayRes(iIndex.ToString)
         Catch ex As Exception
+            DisplayResItem = New CollectionItem
             DisplayResItem.ItemDesc = ""
             DisplayResItem.ItemIndex = 0
             DisplayResItem.ItemType = False
