@@ -142,7 +142,7 @@ Public Class clsGlobalization
                                 Dim LsB1 As ListBox = fCnt
                                 Dim LsItems() As String = sAttrText.Split(",")
                                 For il = 0 To LsB1.Items.Count - 1
-                                    LsB1.Items(il).Text = LsItems(il)
+                                    LsB1.Items(il) = LsItems(il)
                                 Next
                             Case 11 '-- MenuStrip
                                 ' Menu rows need a ParentControl. Its first part names the
