@@ -258,6 +258,7 @@ Public Class clsJobQueue
             .ExecuteNonQuery()
         End With
 
+        Return True
     End Function
 
     Private Sub HandErrors(ByVal ex As System.Exception)
