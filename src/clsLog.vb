@@ -39,7 +39,8 @@ Public Class clsLog
                 MyCollection.Clear()
             End If
 
-            MyCollectionItem.TELEGRAM = Now.ToString + "." + Format(Now.Millisecond, "000") + " - " + pTELEGRAM
+            Dim dtNow As DateTime = Now
+            MyCollectionItem.TELEGRAM = dtNow.ToString + "." + Format(dtNow.Millisecond, "000") + " - " + pTELEGRAM
 
             MyCollection.Add(MyCollectionItem, , , )
 
@@ -55,7 +56,11 @@ Public Class clsLog
 
             MyCollectionItem.TELEGRAM = ""
 
-            MyCollection.Add(MyCollectionItem, MyCollection.Count.ToString, , )
+            Dim iKey As Integer = MyCollection.Count
+            Do While MyCollection.Contains(iKey.ToString)
+                iKey += 1
+            Loop
+            MyCollection.Add(MyCollectionItem, iKey.ToString, , )
 
         Catch ex As Exception
             Throw ex
@@ -93,6 +98,7 @@ Public Class clsLog
             Return True
 
         Catch ex As Exception
+            MyCollectionItem = New CollectionItem
             MyCollectionItem.TELEGRAM = String.Empty
             Return False
 
@@ -111,6 +117,7 @@ Public Class clsLog
 
         Catch ex As Exception
 
+            MyCollectionItem = New CollectionItem
             MyCollectionItem.TELEGRAM = String.Empty
             Return False
 
