@@ -38,6 +38,7 @@ Public Class clsMachineName
             MachineNameItem = MachineName.Item(iIndex.ToString)
 
         Catch ex As Exception
+            MachineNameItem = New CollectionItem
             MachineNameItem.ItemDesc = ""
             MachineNameItem.ItemIndex = 0
 
