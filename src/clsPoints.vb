@@ -217,6 +217,7 @@ Public Class clsPoints
 
         Catch ex As Exception
 
+            MyCollectionItem = New CollectionItem
             MyCollectionItem.X = 0
             MyCollectionItem.Y = 0
 
