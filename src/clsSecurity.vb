@@ -38,28 +38,30 @@ Public Class clsSecurity
         '  Input stream is the file you want to encrypt.
         '  Output stream is the file that is encrypted.
 
-        Dim fsInput As New FileStream(sInputFileName, FileMode.Open, FileAccess.Read)
-        Dim fsOutput As New FileStream(sOutputFileName, FileMode.Create, FileAccess.Write)
+        Using fsInput As New FileStream(sInputFileName, FileMode.Open, FileAccess.Read)
+            Using fsOutput As New FileStream(sOutputFileName, FileMode.Create, FileAccess.Write)
 
-        Dim DES As New DESCryptoServiceProvider
+                Dim DES As New DESCryptoServiceProvider
 
-        '  Set the secret key for the DES algorithm.
-        DES.Key = System.Text.Encoding.ASCII.GetBytes(sKey)
-        '  Set the initialization vector for the DES algorithm.
-        DES.IV = System.Text.Encoding.ASCII.GetBytes(sKey)
+                '  Set the secret key for the DES algorithm.
+                DES.Key = System.Text.Encoding.ASCII.GetBytes(sKey)
+                '  Set the initialization vector for the DES algorithm.
+                DES.IV = System.Text.Encoding.ASCII.GetBytes(sKey)
 
-        '  Create a DES encryptor from the secret key that was entered.
-        Dim desencrypt As ICryptoTransform = DES.CreateEncryptor()
+                '  Create a DES encryptor from the secret key that was entered.
+                Dim desencrypt As ICryptoTransform = DES.CreateEncryptor()
 
-        '  Create Crypto Stream that transforms a stream using the encryption.
-        Dim cryptostream As New CryptoStream(fsOutput, desencrypt, CryptoStreamMode.Write)
+                '  Create Crypto Stream that transforms a stream using the encryption.
+                Dim cryptostream As New CryptoStream(fsOutput, desencrypt, CryptoStreamMode.Write)
 
-        Dim bytearrayinput(CInt(fsInput.Length) - 1) As Byte
-        fsInput.Read(bytearrayinput, 0, bytearrayinput.Length)
-        cryptostream.Write(bytearrayinput, 0, bytearrayinput.Length)
-        cryptostream.Close()
-        fsInput.Close()
-        fsOutput.Close()
+                Dim bytearrayinput(CInt(fsInput.Length) - 1) As Byte
+                fsInput.Read(bytearrayinput, 0, bytearrayinput.Length)
+                cryptostream.Write(bytearrayinput, 0, bytearrayinput.Length)
+                cryptostream.Close()
+                fsInput.Close()
+                fsOutput.Close()
+            End Using
+        End Using
     End Sub
 
     Private Function DecryptFile(ByVal sInputFileName As String, ByVal sKey As String) As Stream
