@@ -13,25 +13,28 @@ Public Class clsTTSByteArrQueue
     Public Function ConDequeue() As ByteArray   ' SyncLock with Monitor.Wait
         SyncLock Me           ' Enter synchronization block 
             Monitor.Enter(Me)
-            If Count = 0 Then ' We can't do Dequeue on empty queue, so we wait for an item... 
-                ' Wait releases the lock while blocked and retakes it before returning, letting
-                ' the producer enqueue.
-                Monitor.Wait(Me)
-            End If
-            Dim TempByteArr As New ByteArray
+            Try
+                While Count = 0 ' We can't do Dequeue on empty queue, so we wait for an item... 
+                    ' Wait releases the lock while blocked and retakes it before returning, letting
+                    ' the producer enqueue.
+                    Monitor.Wait(Me)
+                End While
+                Dim TempByteArr As New ByteArray
 
-            Dim s As String = Dequeue()
-            Dim s1 As String = "Deq "
-            Dim i As Integer
+                Dim s As String = Dequeue()
+                Dim s1 As String = "Deq "
+                Dim i As Integer
 
-            For i = 0 To 13
-                TempByteArr.bArray(i) = Asc(s.Substring(i, 1))
-                s1 = s1 & Format(TempByteArr.bArray(i), "000") & " "
-            Next
+                For i = 0 To 13
+                    TempByteArr.bArray(i) = AscW(s.Substring(i, 1))
+                    s1 = s1 & Format(TempByteArr.bArray(i), "000") & " "
+                Next
             
-            objLog.AddItem(s1)
-            Monitor.Exit(Me)
-            Return TempByteArr
+                objLog.AddItem(s1)
+                Return TempByteArr
+            Finally
+                Monitor.Exit(Me)
+            End Try
         End SyncLock ' Exit synchronization block 
     End Function    ' SyncLock with Monitor.Wait
 
@@ -49,7 +52,7 @@ Public Class clsTTSByteArrQueue
             For i1 = 0 To 13
                 ' One character per byte, so every queued string holds exactly 14 characters for
                 ' the consumer's Substring loop.
-                s1 = s1 & Chr(Value.bArray(i1))
+                s1 = s1 & ChrW(Value.bArray(i1))
             Next
 
             Enqueue(s1)
