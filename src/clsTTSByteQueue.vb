@@ -10,9 +10,14 @@ Public Class clsTTSByteQueue
     Public Function ConDequeue() As Byte
 
         Monitor.Enter(Me)
-        If Me.Count = 0 Then Monitor.Wait(Me)
-        ConDequeue = Me.Dequeue
-        Monitor.Exit(Me)
+        Try
+            While Me.Count = 0
+                Monitor.Wait(Me)
+            End While
+            ConDequeue = Me.Dequeue
+        Finally
+            Monitor.Exit(Me)
+        End Try
 
     End Function
     Public Sub ConEnqueue(ByVal Value As Byte)
