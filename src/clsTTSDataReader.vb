@@ -26,7 +26,10 @@ Public Class clsTTSDataReader
     End Sub
 
     Public Sub StartThread()
-        If DataReaderThread.ThreadState = ThreadState.Running Then Exit Sub
+        If DataReaderThread.IsAlive Then
+            Me.m_DataReaderEvents.Set()
+            Exit Sub
+        End If
         iStopThread = 0
         gLittleQueue.Clear()
         Me.InitializeThread()
