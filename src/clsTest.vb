@@ -369,6 +369,7 @@ Public Class clsTest
         m_TESTNUM = 0
         m_TESTWITHIN = 0
         m_MACHINENAME = ""
+        m_FECURVE = Nothing
         m_BTIME_MS = 0
         m_BTENACITY_RKM = 0
         m_BTENACITY_CNTEX = 0
