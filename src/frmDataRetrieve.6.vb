@@ -42,8 +42,8 @@ Partial Public Class frmDataRetrieve
         sTmp = ObjGlobalization.GetMessage("RPSampleID", "").ToString & ": "
         sTmp = sTmp & objJob.IDJOB.ToString & "  "
         sTmp = sTmp & Format(Now(), "dd/MM/yyyy") & " "
-        ' "hh" gives the 12-hour clock, and no AM/PM is printed.
-        sTmp = sTmp & Format(Now(), "hh:mm") & " "
+        ' "HH" gives the 24-hour clock.
+        sTmp = sTmp & Format(Now(), "HH:mm") & " "
         sTmp = sTmp & ObjGlobalization.GetMessage("RPOperator", "").ToString & ": "
         sTmp = sTmp & objJob.IDOPERATOR & "  " & "Pag. " & MyPageNumber.ToString & "/" & iNeededPages.ToString
         ' Right-aligned so the text ends 50 units before the right edge of the page.
@@ -354,6 +354,11 @@ Partial Public Class frmDataRetrieve
             ' at the top of each page.
             MyPageNumber = 0
         End If
+        fnt.Dispose()
+        fnt1.Dispose()
+        fnt2.Dispose()
+        formatRight.Dispose()
+        formatCenter.Dispose()
     End Sub
 
 
