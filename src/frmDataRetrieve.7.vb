@@ -52,7 +52,7 @@ Partial Public Class frmDataRetrieve
 
 
         'intestazione CUSTOMIZED in c0 e C1
-        sTmp = ObjGlobalization.GetMessage("RPSampleID", "").ToString & ": " & objJob.IDJOB.ToString & "  " & Format(Now, "dd/MM/yyyy") & " " & Format(Now, "hh:mm") & " "
+        sTmp = ObjGlobalization.GetMessage("RPSampleID", "").ToString & ": " & objJob.IDJOB.ToString & "  " & Format(Now, "dd/MM/yyyy") & " " & Format(Now, "HH:mm") & " "
         sTmp = sTmp & ObjGlobalization.GetMessage("RPOperator", "").ToString & ": " & objJob.IDOPERATOR & "  Pag. " & MyPageNumber.ToString & "/" & iNeededPages.ToString
         ' Right-aligned so the header ends 50 units from the page's right edge whatever the paper
         ' width.
@@ -585,6 +585,13 @@ Partial Public Class frmDataRetrieve
 
         End If
 
+        blackPen.Dispose()
+        MyCharTitle.Dispose()
+        MyCharTitle1.Dispose()
+        MyCharText.Dispose()
+        myStringFormatR.Dispose()
+        myStringFormatC.Dispose()
+
     End Sub
 
     'handles the Query PageSetting event
@@ -679,6 +686,12 @@ Partial Public Class frmDataRetrieve
             End Select
             ys += 15
         Next
+
+        MyCharTitle.Dispose()
+        MyCharTitle1.Dispose()
+        MyCharText.Dispose()
+        myStringFormatR.Dispose()
+        myStringFormatC.Dispose()
     End Sub
 
 #End Region
