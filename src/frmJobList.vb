@@ -35,7 +35,7 @@ Public Class frmJobList
             DataGridView1.Columns(1).Width = DataGridView1.Width - 30 - DataGridView1.Columns(0).Width
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
 
@@ -45,7 +45,8 @@ Public Class frmJobList
 
 
         ' Column 0 is IDJOB because of the SELECT order.
-        ThatJob = DataGridView1.CurrentRow.Cells(0).Value
+        If e.RowIndex < 0 Then Exit Sub
+        ThatJob = DataGridView1.Rows(e.RowIndex).Cells(0).Value
         Me.Close()
     End Sub
 End Class
