@@ -78,7 +78,9 @@ Public Class frmMain
             Dim MsgSrc As Stream = ObjSecurity.DecryptXML(TextFilePath & "CCC.CXL")
 
             'Read Language File
-            dts.ReadXml(MsgSrc, XmlReadMode.ReadSchema)
+            Using MsgSrc
+                dts.ReadXml(MsgSrc, XmlReadMode.ReadSchema)
+            End Using
             dtb = dts.Tables(0)
 
             For Each dtc As DataColumn In dtb.Columns
