@@ -212,8 +212,9 @@ Public Class frmMsgBox
     End Sub
     'Ritorna la larghezza del testo espressa in pixel del label lblMsg
     Private Function TextWidth() As Integer
-        Dim gfx As Graphics = lblMsg.CreateGraphics
-        Return gfx.MeasureString(lblMsg.Text, lblMsg.Font).Width
+        Using gfx As Graphics = lblMsg.CreateGraphics
+            Return gfx.MeasureString(lblMsg.Text, lblMsg.Font).Width
+        End Using
     End Function
     'Restituisce il numero di occorrenze (StringToFind) all'interno di una stringa (StringToSearch)
     Private Function InstrCount(ByVal StringToSearch As String, ByVal StringToFind As String) As Integer
