@@ -274,13 +274,7 @@ Partial Public Class frmNewJob
       Ncopies2.Value = .PRINTCOPIES2.ToString
       cmbCountUnit.SelectedIndex = .MCOUNTUNIT
       cmbTenacityUnit.SelectedIndex = .MTENACITYUNIT
-      ' Both branches select index 0, so the pretension unit from a program is always shown as the
-      ' first unit, whatever was stored.
-      If .MPRETENSIONUNIT <> 0 Then
-        cmbPreTensionUnit.SelectedIndex = 0
-      Else
-        cmbPreTensionUnit.SelectedIndex = .MPRETENSIONUNIT
-      End If
+      cmbPreTensionUnit.SelectedIndex = .MPRETENSIONUNIT
 
       SelectedForce = .MFORCEUNIT
       cmbForceUnit.SelectedIndex = .MFORCEUNIT
