@@ -197,7 +197,7 @@ Partial Public Class frmNewJob
     Private Function IsCellSelected(ByVal iKey As Integer) As Boolean
         Dim icount As Integer
 
-        For icount = 1 To dgReports.Rows.Count - 1
+        For icount = 0 To dgReports.Rows.Count - 1
             If dgReports.Rows(icount).Cells(2).Value = iKey Then
                 Return dgReports.Rows(icount).Cells(3).Value = 1
             End If
@@ -315,7 +315,6 @@ Partial Public Class frmNewJob
         Else
             lblElongLimitUMmax.Text = "Max." & "   " & udmEDesc(cmbElongationUnit.SelectedIndex)
         End If
-        lblElongLimitUMmax.Text = "Max." & "   " & udmEDesc(cmbElongationUnit.SelectedIndex)
         lblForceElongUM.Text = udmEDesc(cmbElongationUnit.SelectedIndex)
         ' While objDisplayResults is Nothing, the Partial Work label keeps its text. If both 31
         ' and 32 were 1, the elongation unit written last would win, but the pairing in dgReports
@@ -386,7 +385,10 @@ Partial Public Class frmNewJob
         lblFEscaleForceUM.Text = udmFDesc(cmbForceUnit.SelectedIndex)
         '	*******************************************************************************************************
         lblForceLimitUMmax.Text = "Max." & "   " & udmFDesc(cmbForceUnit.SelectedIndex)
-        lblPartialWorkUMmax.Text = "F2" & "   " & udmFDesc(cmbForceUnit.SelectedIndex)
+        ' With the elongation-based Partial Work (31) on, the label keeps its elongation unit.
+        If objDisplayResults Is Nothing OrElse objDisplayResults.GetItemValue(31) <> 1 Then
+            lblPartialWorkUMmax.Text = "F2" & "   " & udmFDesc(cmbForceUnit.SelectedIndex)
+        End If
         lblElongForceUM.Text = udmFDesc(cmbForceUnit.SelectedIndex)
         '       ***************************************************************************************************
         iSelNdx = cmbForceUnit.SelectedIndex

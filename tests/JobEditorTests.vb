@@ -67,6 +67,21 @@ Public Class JobEditorTests
     End Sub
 
     <Fact>
+    Public Sub AProgramShowsItsStoredUnitsAndTheChosenOnes()
+        Dim f As New frmNewJob
+        f.RunMode = E_RunningMode.FORREPEAT_PROGRAM
+        f.ProgramRow.TableRow = NewProgramRow(New dsProg, "PROG-UNITS")
+        f.ProgramRow.MPRETENSIONUNIT = 3
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal(3, f.cmbPreTensionUnit.SelectedIndex)
+        ' Unit 1 is "% inch", whose limits are percentages.
+        f.cmbElongationUnit.SelectedIndex = 1
+        Assert.Equal("Max.   %", f.lblElongLimitUMmax.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub RunNowQueuesTheSavedJobWithItsTests()
         Dim f As New frmNewJob
         f.RunMode = E_RunningMode.FORNEW_RESULTS
