@@ -6,6 +6,7 @@ Imports System.Windows.Forms
 Public Class frmPrograms
 
     Private Programs As New dsProg
+    Private bSkipSave As Boolean
 
     'dataset temporaneo
 
@@ -19,9 +20,11 @@ Public Class frmPrograms
             ' Every button handler ends with Me.Close, so this is the only place where additions,
             ' copies, edits and deletions reach the file. The schema is written inline so that the
             ' ReadSchema load can rebuild the tables.
-            Programs.WriteXml(Application.StartupPath & "\App_LocalResource\Programs.xml", XmlWriteMode.WriteSchema)
+            If Not bSkipSave Then
+                Programs.WriteXml(Application.StartupPath & "\App_LocalResource\Programs.xml", XmlWriteMode.WriteSchema)
+            End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Me.Dispose()
     End Sub
@@ -35,8 +38,11 @@ Public Class frmPrograms
 
             Dim objRowP As DataRow, objTableP As DataTable
 
-            ' This depends on the inline schema written at close.
+            ' This depends on the inline schema written at close. A file that exists but cannot be
+            ' read is reported and left as it is at close; a missing one is written then.
+            bSkipSave = System.IO.File.Exists(Application.StartupPath & "\App_LocalResource\Programs.xml")
             Programs.ReadXml(Application.StartupPath & "\App_LocalResource\Programs.xml", XmlReadMode.ReadSchema)
+            bSkipSave = False
 
             objTableP = Programs.Tables("PROGRAM")
 
@@ -65,7 +71,9 @@ Public Class frmPrograms
             DataGridView1.Columns(1).Width = 390
 
         Catch ex As Exception
-
+            If bSkipSave Then
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
 
@@ -160,6 +168,7 @@ Public Class frmPrograms
         Dim objTable As DataTable
 
         objTable = Programs.Tables("PROGRAM")
+        If Me.DataGridView1.CurrentRow Is Nothing Then Exit Sub
 
         ' This needs a current row in the grid and takes the first row whose id matches.
         objProgram.TableRow = objTable.Select("IDProgram = " & Me.DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)(0)
@@ -184,6 +193,7 @@ Public Class frmPrograms
     Private Sub cmdElimina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdElimina.Click
 
         Dim objTable As DataTable
+        If Me.DataGridView1.CurrentRow Is Nothing Then Exit Sub
 
         ' ----- carica messaggio di warning
         With frmMsgBox
@@ -237,6 +247,7 @@ Public Class frmPrograms
         Dim NewProgRow As clsProgram
         Dim i As Integer
         Dim curProgID As Integer
+        If Me.DataGridView1.CurrentRow Is Nothing Then Exit Sub
 
         ' ----- carica messaggio di warning
         With frmMsgBox
