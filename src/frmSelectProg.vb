@@ -43,6 +43,7 @@ Public Class frmSelectProg
     End Sub
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         LoadProgram(0)
         Me.Close()
     End Sub
@@ -51,6 +52,7 @@ Public Class frmSelectProg
     ''' Any key, not only Enter, picks the current row and closes the dialog.
     ''' </summary>
     Private Sub DataGridView1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DataGridView1.KeyPress
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         LoadProgram(0)
         Me.Close()
     End Sub
