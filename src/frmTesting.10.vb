@@ -393,8 +393,12 @@ Partial Public Class frmTesting
         MainGraph.Invalidate()
         MainGraph.Refresh()
 
-        MainGraph.GraphPane.GraphObjList.Add(Box1)
-        MainGraph.GraphPane.GraphObjList.Add(Box2)
+        If objJob.DISPLAY_LIMITVALUESFORCE = True Then
+            MainGraph.GraphPane.GraphObjList.Add(Box1)
+        End If
+        If objJob.DISPLAY_LIMITVALUESELONGATION = True Then
+            MainGraph.GraphPane.GraphObjList.Add(Box2)
+        End If
         MainGraph.Invalidate()
         MainGraph.Refresh()
     End Sub
@@ -406,8 +410,12 @@ Partial Public Class frmTesting
         MainGraph.Invalidate()
         MainGraph.Refresh()
 
-        MainGraph.GraphPane.GraphObjList.Add(Box1)
-        MainGraph.GraphPane.GraphObjList.Add(Box2)
+        If objJob.DISPLAY_LIMITVALUESFORCE = True Then
+            MainGraph.GraphPane.GraphObjList.Add(Box1)
+        End If
+        If objJob.DISPLAY_LIMITVALUESELONGATION = True Then
+            MainGraph.GraphPane.GraphObjList.Add(Box2)
+        End If
 
         MainGraph.Invalidate()
         MainGraph.Refresh()
@@ -419,7 +427,9 @@ Partial Public Class frmTesting
         SideGraph1.Invalidate()
         SideGraph1.Refresh()
 
-        SideGraph1.GraphPane.GraphObjList.Add(Box3)
+        If objJob.DISPLAY_LIMITVALUESFORCE = True Then
+            SideGraph1.GraphPane.GraphObjList.Add(Box3)
+        End If
         SideGraph1.Invalidate()
         SideGraph1.Refresh()
     End Sub
@@ -429,7 +439,9 @@ Partial Public Class frmTesting
         SideGraph1.Invalidate()
         SideGraph1.Refresh()
 
-        SideGraph1.GraphPane.GraphObjList.Add(Box3)
+        If objJob.DISPLAY_LIMITVALUESFORCE = True Then
+            SideGraph1.GraphPane.GraphObjList.Add(Box3)
+        End If
         SideGraph1.Invalidate()
         SideGraph1.Refresh()
     End Sub
@@ -440,7 +452,9 @@ Partial Public Class frmTesting
         SideGraph2.Invalidate()
         SideGraph2.Refresh()
 
-        SideGraph2.GraphPane.GraphObjList.Add(Box4)
+        If objJob.DISPLAY_LIMITVALUESELONGATION = True Then
+            SideGraph2.GraphPane.GraphObjList.Add(Box4)
+        End If
         SideGraph2.Invalidate()
         SideGraph2.Refresh()
     End Sub
@@ -450,7 +464,9 @@ Partial Public Class frmTesting
         SideGraph2.Invalidate()
         SideGraph2.Refresh()
 
-        SideGraph2.GraphPane.GraphObjList.Add(Box4)
+        If objJob.DISPLAY_LIMITVALUESELONGATION = True Then
+            SideGraph2.GraphPane.GraphObjList.Add(Box4)
+        End If
         SideGraph2.Invalidate()
         SideGraph2.Refresh()
     End Sub
