@@ -76,8 +76,8 @@ Partial Public Class frmTesting
                 CurrRow += CELLHEIGHT
                 Grafico.DrawString(GridSubHeaders(iR), MyFont, Brushes.PaleGoldenrod, CurrCol + (CellWidth / 2), CurrRow, DrawFormat)
 
-                CurrCol += CellWidth + 6
             End If
+            CurrCol += CellWidth + 6
         Next
 
     End Sub
