@@ -276,9 +276,6 @@ Partial Public Class frmTesting
 
                 Try
                     dStartTime = DateAndTime.Timer
-                    ' The caption switches to the suspend command before the port is opened, so
-                    ' the next click takes the suspend branch.
-                    cmdJob3.Text = cmdb3Desc(1)
                     Call objLog.AddItem("Now initializing and opening serial port")
                     gSerialPort.TT_Initialize(objParam.SerialPort)
 
@@ -291,6 +288,11 @@ Partial Public Class frmTesting
                         Call objLog.AddItem("Now starting objConsumer")
                         .StartThread()
                     End With
+                    ' The caption switches to the suspend command once the consumer runs, so the
+                    ' next click takes the suspend branch.
+                    If objConsumer.IsConsumerRunning Then
+                        cmdJob3.Text = cmdb3Desc(1)
+                    End If
 
                 Catch ex
                     Call objLog.AddItem("Error occured during job start: " & ex.Message)
@@ -305,8 +307,11 @@ Partial Public Class frmTesting
                     End With
                 End Try
 
-                ' Reached after both a successful start and a failed one.
-                cmbJobQueue.Enabled = True
+                ' Reached after both a successful start and a failed one; the selector is
+                ' re-enabled only when the job did not start.
+                If Not objConsumer.IsConsumerRunning Then
+                    cmbJobQueue.Enabled = True
+                End If
 
             Case cmdb3Desc(1)
                 Me.Cursor = Cursors.WaitCursor
@@ -381,11 +386,11 @@ Partial Public Class frmTesting
     End Sub
 
     Private Sub GetJobData()
-        lbl_currenttest.Text = "Test 0/" & (objJob.TESTNUM * objJob.TESTWITHIN).ToString
         objJob.ActiveConnection = MainConnection
         objJob.IDJOB = JobToProcess
         objJob.IsTemporary = True
         objJob.GetData()
+        lbl_currenttest.Text = "Test 0/" & (objJob.TESTNUM * objJob.TESTWITHIN).ToString
 
         If objJob.pFound = False Then
             cmdJob3.Visible = True
