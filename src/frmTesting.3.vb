@@ -465,9 +465,9 @@ Partial Public Class frmTesting
         End If
         ' This sets it to view the first 7 fields.
         HScrollBar1.Value = 1
-        ' The bar only shows when there are more than 9 value columns. Maximum is set from 9
-        ' columns up, so at exactly 9 columns it has a range but stays hidden.
-        HScrollBar1.Visible = (iColumnsCount > 9)
+        ' The bar only shows when there are more than 8 value columns, which matches the
+        ' columns count from which Maximum is given a range.
+        HScrollBar1.Visible = (iColumnsCount > 8)
         MyPicGraph.Image = Bmp
     End Sub
 #End Region
