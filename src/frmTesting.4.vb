@@ -262,7 +262,7 @@ Partial Public Class frmTesting
         GraphSize(2, 3) = SideGraph2.Height
         GraphSize(3, 0) = SideGraph3.Top
         GraphSize(3, 1) = SideGraph3.Left
-        GraphSize(3, 2) = SideGraph2.Width
+        GraphSize(3, 2) = SideGraph3.Width
         GraphSize(3, 3) = SideGraph3.Height
         GraphSize(4, 0) = SideGraph4.Top
         GraphSize(4, 1) = SideGraph4.Left
@@ -337,7 +337,7 @@ Partial Public Class frmTesting
             DeleteSingle.Enabled = True
         End If
         DeleteAll.Text = ObjGlobalization.GetMessage("DelAll", Me.cmbJobQueue.Text)
-        DeleteMenu.Show(cmbJobQueue.Location)
+        DeleteMenu.Show(cmbJobQueue.Parent.PointToScreen(cmbJobQueue.Location))
 
     End Sub
 
