@@ -33,7 +33,7 @@ Partial Public Class frmTesting
             UpdateVal(1, CnForce(Udm_Force.gf, objJob.MFORCEUNIT, CDbl(row("BFORCE_GF"))))
             UpdateVal(2, CDbl(row("BELONGATION_PERCENT")))
             UpdateVal(3, CnElongation(Udm_Elongation.mm, objJob.MELONGATIONUNIT, CDbl(row("BELONGATION_MM")), 0))
-            UpdateVal(4, CDbl(row("PARTIALWORKDONEFORCE_CNCM")))
+            UpdateVal(4, CnForce(Udm_Force.cN, objJob.MFORCEUNIT, CDbl(row("PARTIALWORKDONEFORCE_CNCM"))))
             UpdateVal(7, CDbl(row("SECANTMODULUSFORCE_CNTEX")))
             UpdateVal(10, CDbl(row("YOUNGMODULUS_CNTEX")))
             UpdateVal(11, CDbl(row("INITIALMODULUS1_CNTEX")))
@@ -41,7 +41,7 @@ Partial Public Class frmTesting
             UpdateVal(13, CDbl(row("ELONGATIONATFORCE_PERCENT")))
             UpdateVal(14, CnElongation(Udm_Elongation.mm, objJob.MELONGATIONUNIT, CDbl(row("ELONGATIONATFORCE_MM")), 0))
             UpdateVal(15, CnForce(Udm_Force.gf, objJob.MFORCEUNIT, CDbl(row("FORCEATELONGATION_GF"))))
-            UpdateVal(16, CDbl(row("BWORKDONE_CNCM")))
+            UpdateVal(16, CnForce(Udm_Force.cN, objJob.MFORCEUNIT, CDbl(row("BWORKDONE_CNCM"))))
             ' Break time arrives in milliseconds and is shown in seconds.
             UpdateVal(17, CDbl(row("BTIME_MS") / 1000))
             ' For tenacity unit 3 the RKM value is used as is; any other unit is converted from
@@ -310,12 +310,12 @@ Partial Public Class frmTesting
         ' If the full message is not a known key, its first seven characters are tried as the
         ' error code.
         If sTestoErrore = "" Then
-            sCodiceErrore = e.Message.Substring(0, 7)
+            sCodiceErrore = Strings.Left(e.Message, 7)
             sTestoErrore = ObjGlobalization.GetMessage(sCodiceErrore, "")
         End If
         ' A leading HELPF64 is dropped from the code shown to the user; the message text was
         ' already looked up before the prefix was removed.
-        If sCodiceErrore.Substring(0, 7).ToUpper = "HELPF64" Then
+        If Strings.Left(sCodiceErrore, 7).ToUpper = "HELPF64" Then
             sCodiceErrore = sCodiceErrore.Substring(7)
         End If
 
