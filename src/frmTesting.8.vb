@@ -266,6 +266,10 @@ Partial Public Class frmTesting
             Call oComm.Close()      'Chiudo la comunicazione
         Catch ex As Exception
             'Ignoriamo l'errore...
+            Try
+                Call oComm.Close()      'Chiudo la comunicazione
+            Catch
+            End Try
         End Try
 
     End Sub
@@ -461,6 +465,13 @@ Partial Public Class frmTesting
             dTotVal(j) = 0
         Next
 
+        JobToProcess = cmbJobQueue.SelectedValue
+
+        objJob.ActiveConnection = MainConnection
+        objJob.IDJOB = JobToProcess
+        objJob.IsTemporary = True
+        objJob.GetData()
+
         'Creazione delle griglie
         GridSetup(objJob.DISPLAY_SHOWGROUPPEDBYBOBIN)
 
@@ -473,13 +484,6 @@ Partial Public Class frmTesting
         lblDashboard_2A.Text = ""
         lblDashboard_3A.Text = ""
         lbJobOnWork.Text = ObjGlobalization.GetMessage("JobDesc", objJob.IDJOB.ToString & " (" & objJob.ARTICLE.Trim & ")")
-
-        JobToProcess = cmbJobQueue.SelectedValue
-
-        objJob.ActiveConnection = MainConnection
-        objJob.IDJOB = JobToProcess
-        objJob.IsTemporary = True
-        objJob.GetData()
 
         If objJob.pFound Then
             'Qui leggo le unità di misura impostate nel JOB
