@@ -26,13 +26,13 @@ Partial Public Class frmTesting
             If bAverage = True Then
                 Dim N As Integer
                 For N = 0 To AvgSinglePointList.Count - 1
-                    ' Each point gets its own curve so that it can take its own colour xColorM(N + 1);
-                    ' xColorM is filled from index 1.
+                    ' Each point is a bobbin's average and gets its own curve so that it can take
+                    ' its bobbin's colour; bobbins are numbered from 1.
                     pPointList = New PointPairList
                     pPointList.Clear()
                     pPointList.Add(AvgSinglePointList(N))
-                    pcurve = .AddCurve("", pPointList, xColorM(N + 1), SymbolType.Triangle)
-                    pcurve.Symbol.Fill = New Fill(Color.Blue, xColorM(N + 1), Color.Blue)
+                    pcurve = .AddCurve("", pPointList, BobbinColor(N + 1), SymbolType.Triangle)
+                    pcurve.Symbol.Fill = New Fill(Color.Blue, BobbinColor(N + 1), Color.Blue)
                 Next N
             Else
                 Dim N As Integer

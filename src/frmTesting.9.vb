@@ -255,10 +255,13 @@ Partial Public Class frmTesting
             ' Case 1 restarts the sums for each bobbin, and the last sample divides them. For
             ' example, with 3 samples of elongation 10, 12 and 14 the average is 12.
             Select Case mDat0
-                Case 1
-                    avgC = Elongation
-                    avgF = Force
                 Case iColumnsNum
+                    ' With one test per bobbin the last sample is also the first, so the sums
+                    ' restart here.
+                    If mDat0 = 1 Then
+                        avgC = 0
+                        avgF = 0
+                    End If
                     avgC += Elongation
                     avgF += Force
                     avgC /= iColumnsNum
@@ -285,6 +288,9 @@ Partial Public Class frmTesting
                         objPoints1.AddItem(i2, avgF)
                         objPoints2.AddItem(i2, avgC)
                     End If
+                Case 1
+                    avgC = Elongation
+                    avgF = Force
                 Case Else
                     avgC += Elongation
                     avgF += Force
@@ -320,7 +326,10 @@ Partial Public Class frmTesting
 
         ComputeStatData()
 
-        If bDrawGraphs = False Then Exit Sub
+        If bDrawGraphs = False Then
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         Dim Csv3, Med3, VMin3, VMax3, passo3, dX As Double
         Csv3 = objPoints1.Deviazione_Standard
@@ -459,6 +468,16 @@ Partial Public Class frmTesting
         Next
     End Sub
 
+    ''' <summary>
+    ''' The colour of bobbin i in the grouped view: red when its averages break a limit, cyan for
+    ''' the last bobbin and blue otherwise, as xColorM does for single tests.
+    ''' </summary>
+    Private Function BobbinColor(ByVal i As Integer) As Color
+        If xColorF1(i) = Color.Red Or xColorE1(i) = Color.Red Then Return Color.Red
+        If i = BobPlotListArray.Count - 1 Then Return Color.Cyan
+        Return Color.Blue
+    End Function
+
     Private Sub Paint_Maingraph(ByVal bAverage As Boolean)
         Dim myPane As GraphPane
         Dim myCurve, myCurve1 As LineItem
@@ -486,7 +505,7 @@ Partial Public Class frmTesting
                 myPoints = BobPlotListArray(i)
                 myCurve = myPane.AddCurve(String.Empty, _
                     myPoints, _
-                    xColorM(i), _
+                    BobbinColor(i), _
                     SymbolType.Default)
             Next
         Else
