@@ -12,11 +12,11 @@ Public Class frmWhatToDo
             Case 1
                 Button1.Focus()
             Case 2
-                Button2.Focus()
+                Button2.Select()
             Case 3
-                Button3.Focus()
+                Button3.Select()
             Case 4
-                Button4.Focus()
+                Button4.Select()
         End Select
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
