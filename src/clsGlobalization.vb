@@ -24,7 +24,9 @@ Public Class clsGlobalization
         ds = New DataSet
         Try
             stream = clsSec.DecryptXML(AttrPath)
-            ds.ReadXml(stream, XmlReadMode.ReadSchema)
+            Using stream
+                ds.ReadXml(stream, XmlReadMode.ReadSchema)
+            End Using
             pTableCntAttribute = ds.Tables(0)
         Catch ex As Exception
             Return False
@@ -33,7 +35,9 @@ Public Class clsGlobalization
         ds = New DataSet
         Try
             stream = clsSec.DecryptXML(MsgsPath)
-            ds.ReadXml(stream, XmlReadMode.ReadSchema)
+            Using stream
+                ds.ReadXml(stream, XmlReadMode.ReadSchema)
+            End Using
             pTableCntMessages = ds.Tables(0)
         Catch ex As Exception
             Return False
