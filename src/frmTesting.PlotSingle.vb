@@ -459,19 +459,19 @@ Partial Public Class frmTesting
         ' ArgumentOutOfRangeException.
         pb_RunningTest.Value = iItem
         Dim Time As Double
-        Dim sCunt As String
-        sCunt = "Test " & iItem.ToString & "/" & pb_RunningTest.Maximum.ToString & " Total job " & Format(iItem / pb_RunningTest.Maximum * 100, "##0") & " %"
-        sCunt = sCunt & "     "
+        Dim sProgress As String
+        sProgress = "Test " & iItem.ToString & "/" & pb_RunningTest.Maximum.ToString & " Total job " & Format(iItem / pb_RunningTest.Maximum * 100, "##0") & " %"
+        sProgress = sProgress & "     "
         Time = TimeRemaining(iItem, pb_RunningTest.Maximum)
         ' Whole minutes come from integer division and the seconds are rounded. For example, 125 s
         ' shows "2 min 5 sec". Exactly 60 s stays in the seconds branch.
         If Time > 60 Then
-            sCunt = sCunt & "Finished in >>> " & (CInt(Time) \ 60).ToString & " min " & (CInt(Time) Mod 60).ToString & " sec"
+            sProgress = sProgress & "Finished in >>> " & (CInt(Time) \ 60).ToString & " min " & (CInt(Time) Mod 60).ToString & " sec"
         Else
-            sCunt = sCunt & "Finished in >>> " & CInt(Time).ToString & " sec"
+            sProgress = sProgress & "Finished in >>> " & CInt(Time).ToString & " sec"
         End If
 
-        Me.lbl_currenttest.Text = sCunt
+        Me.lbl_currenttest.Text = sProgress
         Me.lbl_currenttest.Refresh()
     End Sub
 
