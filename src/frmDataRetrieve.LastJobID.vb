@@ -9,15 +9,15 @@ Partial Public Class frmDataRetrieve
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' LastJobID reads and writes lji directly with no range check, so any Integer is accepted and
-    ''' returned as is, including zero or a negative value.
+    ''' LastJobID reads and writes iLastJobID directly with no range check, so any Integer is
+    ''' accepted and returned as is, including zero or a negative value.
     ''' </summary>
     Public Property LastJobID() As Integer
         Get
-            Return lji
+            Return iLastJobID
         End Get
         Set(ByVal value As Integer)
-            lji = value
+            iLastJobID = value
         End Set
     End Property
 End Class

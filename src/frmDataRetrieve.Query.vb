@@ -281,9 +281,9 @@ Partial Public Class frmDataRetrieve
     ' A loaded job sets a two-day window, from one day before its date to one day after. The
     ' window is set before the query is built, because ExecuteQuery reads the pickers when it
     ' binds the dates.
-    If lji <> -1 Then
+    If iLastJobID <> -1 Then
       objJob.ActiveConnection = MainConnection
-      objJob.IDJOB = lji
+      objJob.IDJOB = iLastJobID
       objJob.IsTemporary = False
       objJob.GetData()
       If objJob.pFound Then
@@ -300,7 +300,7 @@ Partial Public Class frmDataRetrieve
 
         ' Cerca il job appena salvato tra quelli caricati in griglia e lo evidenzia
         For li = 1 To DataGridView1.Rows.Count
-          If DataGridView1.Rows(li - 1).Cells(0).Value = lji Then
+          If DataGridView1.Rows(li - 1).Cells(0).Value = iLastJobID Then
             DataGridView1.Rows(li - 1).Selected = True
           End If
         Next li

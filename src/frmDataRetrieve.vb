@@ -121,7 +121,7 @@ Partial Public Class frmDataRetrieve
     Dim dTotArray(,) As String
 
 
-    Dim lji As Integer          'Indice conteggio colonne
+    Dim iLastJobID As Integer          'Indice conteggio colonne
     Dim iStart As Integer       'Indice colonna di partenza
 #End Region
 

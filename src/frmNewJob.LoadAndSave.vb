@@ -9,19 +9,19 @@ Partial Public Class frmNewJob
 
     Public Property ReadFromTemp() As Boolean
         Get
-            ReadFromTemp = bbb
+            ReadFromTemp = bReadFromTemp
         End Get
         Set(ByVal value As Boolean)
-            bbb = value
+            bReadFromTemp = value
         End Set
     End Property
 
     Public Property LastJobID() As Integer
         Get
-            LastJobID = lji
+            LastJobID = iLastJobID
         End Get
         Set(ByVal value As Integer)
-            lji = value
+            iLastJobID = value
         End Set
     End Property
 
@@ -117,8 +117,8 @@ Partial Public Class frmNewJob
                 objJob = New clsJob()
                 objJob.ActiveConnection = MainConnection
                 ' IDJOB and IsTemporary must be set before GetData, which loads the job they name.
-                objJob.IDJOB = lji
-                objJob.IsTemporary = bbb
+                objJob.IDJOB = iLastJobID
+                objJob.IsTemporary = bReadFromTemp
                 objJob.GetData()
                 objJobQueue = New clsJobQueue()
                 objJobQueue.ActiveConnection = MainConnection

@@ -79,8 +79,8 @@ Partial Public Class frmNewJob
 
 
     '------------------------------------------------------------------------
-    Private lji As Int32
-    Private bbb As Boolean
+    Private iLastJobID As Int32
+    Private bReadFromTemp As Boolean
     ''' <summary>
     ''' Both selections are 0 until assigned.
     ''' </summary>
