@@ -272,6 +272,13 @@ Module TensoModule
         End If
         Return rValue
     End Function
+    ''' <summary>
+    ''' Seconds since dStart, an earlier DateAndTime.Timer reading. Timer starts again from 0 at
+    ''' midnight, so the difference is taken modulo a day.
+    ''' </summary>
+    Public Function ElapsedSince(ByVal dStart As Double) As Double
+        Return (DateAndTime.Timer - dStart + 86400) Mod 86400
+    End Function
     Public Function CnTitolo(ByVal tFrom As Udm_Title, ByVal tInto As Udm_Title, ByVal tValue As Double) As Double
         Dim rValue As Double = 0
         ' Same-unit flags are all False, so an unchanged unit returns the input as is.

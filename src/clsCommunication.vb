@@ -116,7 +116,7 @@ Public Class clsCommunication
             ' Keeps the form responsive during the wait. UI event handlers can run inside this
             ' loop.
             Application.DoEvents()
-            If (DateAndTime.Timer - StartTime + 86400) Mod 86400 > TT_TimeOut Then '---- Elapsed time > Time out ?
+            If ElapsedSince(StartTime) > TT_TimeOut Then '---- Elapsed time > Time out ?
                 If Me.BytesToRead = 0 Then
                     eS = "Help017A" ' No answer
                     Return eS

@@ -117,7 +117,7 @@ Public Class clsTTSDataReader
 
                 Else
                     'check the watchdog for disconnection
-                    If (DateAndTime.Timer - StartTime + 86400) Mod 86400 >= objParam.ComTimeout Then
+                    If ElapsedSince(StartTime) >= objParam.ComTimeout Then
                         For iLoop = 0 To 13
                             ' An all-&HFF frame marks ComTimeout seconds with no complete frame;
                             ' the timer is reset so one marker is queued per period.
@@ -175,7 +175,7 @@ Public Class clsTTSDataReader
             Do
                 If gLittleQueue.Count > 0 Then
                     Exit Do
-                ElseIf (DateAndTime.Timer - StartTime + 86400) Mod 86400 > 5 Then
+                ElseIf ElapsedSince(StartTime) > 5 Then
                     ' After 5 seconds with no further byte the frame is given up as invalid, and
                     ' the caller overwrites it with 254 markers.
                     Return False

@@ -422,7 +422,7 @@ Partial Public Class frmTesting
     ''' </summary>
     Private Function TimeRemaining(ByVal iProg As Integer, ByVal iTot As Integer) As Double
         'Questa funzione mi calcola i secondi rimanenti
-        TimeRemaining = (DateAndTime.Timer - dStartTime + 86400) Mod 86400
+        TimeRemaining = ElapsedSince(dStartTime)
         TimeRemaining = TimeRemaining / (iProg)
         TimeRemaining = TimeRemaining * (iTot - iProg)
 
