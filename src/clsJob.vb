@@ -1578,7 +1578,6 @@ Public Class clsJob
             .Transaction = m_Transaction
             .Parameters.AddWithValue("@IDJOB", m_IDJOB)
         End With
-        pErrors = False
         Try
             Returned = Cmd.ExecuteNonQuery
         Catch Ex As Exception
