@@ -439,9 +439,9 @@ Public Class clsTest
         End With
         pErrors = False
         Try
-            ' The value returned by the command is stored as the record key, and later Update,
-            ' Delete and GetData calls use that key.
-            m_IDTEST = cmd.ExecuteNonQuery
+            ' The key of the new row, returned by the command, is stored as the record key, and
+            ' later Update, Delete and GetData calls use that key.
+            m_IDTEST = cmd.ExecuteScalar
         Catch ex As Exception
             pErrors = True
             Call HandErrors(ex)

@@ -81,6 +81,7 @@ Public Class DatabaseTests
     Public Sub ATestIsFoundByItsNumberWithItsWholeCurve()
         Dim idJob As Integer = 800000 + New Random().Next(99999)
         Dim curve(20000) As Byte
+        Dim insertedKey As Integer
         For i As Integer = 0 To curve.Length - 1
             curve(i) = CByte(i Mod 251)
         Next
@@ -90,12 +91,14 @@ Public Class DatabaseTests
                 .FECURVE = curve
                 .Insert()
                 Assert.False(.pErrors)
+                insertedKey = .IDTEST
             End With
         Next
 
         Dim found As clsTest = NewTest(True, idJob, 2, 0)
         found.GetByTestNum()
         Assert.True(found.pFound)
+        Assert.Equal(insertedKey, found.IDTEST)
         Assert.Equal("Frame 2", found.MACHINENAME)
         Assert.Equal(-1, found.BTIME_MS)
         Assert.Equal(curve, found.FECURVE)

@@ -1,8 +1,9 @@
 ' Part of the SQL Server stand-in: runs the T-SQL that the program and its schema use on SQLite
 ' (Mono.Data.Sqlite over Debian's libsqlite3). It translates only the forms they need: the dbo.
-' prefix and three-part column names, '+' between strings, ISNULL, TRUNCATE TABLE, the schema's
-' column types and identity keys, SET options, stored procedures from the schema file, and the
-' implicit nvarchar-to-number conversion of a parameter compared with a number column.
+' prefix and three-part column names, '+' between strings, ISNULL, SCOPE_IDENTITY, TRUNCATE
+' TABLE, the schema's column types and identity keys, SET options, stored procedures from the
+' schema file, and the implicit nvarchar-to-number conversion of a parameter compared with a
+' number column.
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -483,6 +484,7 @@ Public Class Engine
             Dim s As String = parts(k)
             s = Regex.Replace(s, "\[?\bdbo\]?\.", "", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bISNULL\s*\(", "IFNULL(", RegexOptions.IgnoreCase)
+            s = Regex.Replace(s, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", RegexOptions.IgnoreCase)
             ' '+' next to a string literal joins strings.
             If k > 0 AndAlso parts(k - 1).StartsWith("'") Then s = Regex.Replace(s, "^(\s*)\+", "$1||")
             If k < parts.Count - 1 AndAlso parts(k + 1).StartsWith("'") Then s = Regex.Replace(s, "\+(\s*)$", "||$1")
