@@ -354,8 +354,9 @@ Public Class clsTTSConsumer
         If m_bThreadRunning Then
             m_bAbortThread = True
             m_bStopThread = True
-            ' Reset makes the consumer block at its next wait instead of running another row.
-            m_ConsumerEvents.Reset()
+            ' Set comes after the flags, so the consumer ends at its next wait instead of running
+            ' another row.
+            m_ConsumerEvents.Set()
             objDataReader.BreakThread()
         End If
 
