@@ -156,9 +156,10 @@ Public Class clsTTSConsumer
     End Sub
 
     Public Sub Destroy()
-        ' Set releases a MainTask blocked between rows, so it can see m_bStopThread.
-        m_ConsumerEvents.Set()
+        ' The flag is set before Set releases a MainTask blocked between rows, so it sees
+        ' m_bStopThread and ends.
         m_bStopThread = True
+        m_ConsumerEvents.Set()
         objDataReader.BreakThread()
 
         objDataReader = Nothing
