@@ -714,6 +714,10 @@ Public Class clsTTSConsumer
         Try
             m_AutoExit = -1
             ReadMoreData(row)
+            ' A stop during its retries ends the test as the stops above do.
+            If m_AutoExit = 3 Then
+                Return 99
+            End If
 
         Catch ex As Exception
             m_AutoExit = 3
@@ -799,7 +803,7 @@ Endme:
     Private Sub ReadMoreData(ByRef row As DataRow)
         ' Reads the result block from the instrument and fills the measurement columns of row,
         ' using also the curve that ReadDataFromDevice stored in FECurve. If m_bStopJob ends a
-        ' retry, it returns with those columns unset.
+        ' retry, it returns with those columns unset and m_AutoExit at 3.
         Dim i As Integer
 
         Dim Cnt As Integer = 0
@@ -821,6 +825,7 @@ Endme:
 
                     If m_bStopJob Then
                         RaiseEvent ThreadStopped(Me, False)
+                        m_AutoExit = 3
                         GoTo Endme
 
                     End If

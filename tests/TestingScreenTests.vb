@@ -82,6 +82,38 @@ Public Class TestingScreenTests
         Assert.Equal("No", box.mboxRetVal)
     End Sub
 
+    ''' <summary>A message box that the consumer's thread shows within the given seconds.</summary>
+    Private Shared Function ShownBox(ByVal seconds As Integer) As frmMsgBox
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        While Now < deadline
+            Application.DoEvents()
+            For Each open As Form In Application.OpenForms
+                If TypeOf open Is frmMsgBox AndAlso open.Visible Then Return CType(open, frmMsgBox)
+            Next
+            Threading.Thread.Sleep(50)
+        End While
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub AStopChosenWhileTheResultsAreReadEndsTheJob()
+        Dim queued As Integer = QueuedJob(E_JobStatus.JOB_PENDING, 2)
+        Dim f As New frmTesting
+        f.Show()
+        Application.DoEvents()
+        f.cmbJobQueue.SelectedValue = queued
+        ' The instrument answers the first read of the results with a soft error.
+        IO.File.WriteAllText(Environment.GetEnvironmentVariable("INSTRUMENT_CONTROL"), "1:40")
+        CType(Part(f, "cmdJob3"), Button).PerformClick()
+        Dim box As frmMsgBox = ShownBox(30)
+        Assert.NotNull(box)
+        box.Invoke(New MethodInvoker(AddressOf box.cmd1.PerformClick))
+        ' The job ends there: the unread test is not run on, so no further error is shown.
+        Assert.Null(ShownBox(5))
+        Click(Part(f, "cmdClose"))
+        ClearTempTables()
+    End Sub
+
     <Fact>
     Public Sub StartRunsTheQueuedJobAndStoresItsTests()
         Dim lastJob As Integer = objParam.LastJob
