@@ -1093,7 +1093,8 @@ Endme:
 
     ''' <summary>
     ''' Copies the temporary job and its tests into the permanent tables under a new job id, then
-    ''' deletes the temporary data. Each step reports its own error, and the next step still runs.
+    ''' deletes the temporary data. Each step reports its own error. A job that cannot be loaded or
+    ''' saved stops there and its temporary data stays; after that the next step still runs.
     ''' </summary>
     Private Sub SaveTempTable()
         Dim Cn As New SqlClient.SqlConnection
@@ -1115,6 +1116,10 @@ Endme:
             objJob.IsTemporary = False
             objJob.JOBDATE = Now
             objJob.Insert()
+            ' Insert reports its failure in pErrors rather than by throwing.
+            If objJob.pErrors Then
+                Throw New Exception("Job_ins")
+            End If
             objJob.GetMaxKey()
 
             IdJob = objJob.IDJOB
@@ -1122,9 +1127,9 @@ Endme:
             Cn.Close()
         Catch ex As Exception
             RaiseEvent ConsumerError(Me, ex)
+            Exit Sub
         End Try
 
-        ' If the block above failed, IdJob is still 0 and the copy below uses it.
         Try
 
             Dim sqlDatAd As New SqlDataAdapter("SELECT * FROM Test", m_ConnectionString)
