@@ -393,6 +393,9 @@ Public Class clsTTSConsumer
             m_ConsumerThread = New Thread(AddressOf MainTask)
             m_ConsumerThread.Name = "TTSConsumer"
             objDataReader.BreakThread()
+            ' The broken reader may still be ending when MainTask starts its reader, so a new one
+            ' takes its place, as in RestartThread.
+            objDataReader = New clsTTSDataReader
         End If
 
         m_ConsumerEvents.Close()

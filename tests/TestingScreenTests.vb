@@ -96,7 +96,7 @@ Public Class TestingScreenTests
     End Function
 
     <Fact>
-    Public Sub AStopChosenWhileTheResultsAreReadEndsTheJob()
+    Public Sub AStopWhileTheResultsAreReadEndsTheJobAndStartRunsItAgain()
         Dim queued As Integer = QueuedJob(E_JobStatus.JOB_PENDING, 2)
         Dim f As New frmTesting
         f.Show()
@@ -110,6 +110,21 @@ Public Class TestingScreenTests
         box.Invoke(New MethodInvoker(AddressOf box.cmd1.PerformClick))
         ' The job ends there: the unread test is not run on, so no further error is shown.
         Assert.Null(ShownBox(5))
+        ' Started again, the job runs through and is stored.
+        Dim lastJob As Integer = objParam.LastJob
+        CType(Part(f, "cmdJob3"), Button).PerformClick()
+        Dim deadline As Date = Now.AddSeconds(30)
+        While objParam.LastJob = lastJob AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Assert.NotEqual(lastJob, objParam.LastJob)
+        ' The consumer's completion goes on redrawing the stored job on MainConnection.
+        deadline = Now.AddSeconds(3)
+        While Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
         Click(Part(f, "cmdClose"))
         ClearTempTables()
     End Sub
