@@ -82,6 +82,25 @@ Public Class TestingScreenTests
         Assert.Equal("No", box.mboxRetVal)
     End Sub
 
+    ''' <summary>
+    ''' The job that the screen's consumer stores after lastJob, once its completion has redrawn
+    ''' it, or lastJob when none is stored within a minute.
+    ''' </summary>
+    Private Shared Function StoredJob(ByVal lastJob As Integer) As Integer
+        Dim deadline As Date = Now.AddSeconds(60)
+        While objParam.LastJob = lastJob AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        ' The consumer's completion goes on redrawing the stored job on MainConnection.
+        deadline = Now.AddSeconds(3)
+        While Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Return objParam.LastJob
+    End Function
+
     ''' <summary>A message box that the consumer's thread shows within the given seconds.</summary>
     Private Shared Function ShownBox(ByVal seconds As Integer) As frmMsgBox
         Dim deadline As Date = Now.AddSeconds(seconds)
@@ -113,18 +132,7 @@ Public Class TestingScreenTests
         ' Started again, the job runs through and is stored.
         Dim lastJob As Integer = objParam.LastJob
         CType(Part(f, "cmdJob3"), Button).PerformClick()
-        Dim deadline As Date = Now.AddSeconds(30)
-        While objParam.LastJob = lastJob AndAlso Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
-        Assert.NotEqual(lastJob, objParam.LastJob)
-        ' The consumer's completion goes on redrawing the stored job on MainConnection.
-        deadline = Now.AddSeconds(3)
-        While Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
+        Assert.NotEqual(lastJob, StoredJob(lastJob))
         Click(Part(f, "cmdClose"))
         ClearTempTables()
     End Sub
@@ -140,19 +148,8 @@ Public Class TestingScreenTests
         Assert.Equal("START", Part(f, "cmdJob3").Text)
         CType(Part(f, "cmdJob3"), Button).PerformClick()
 
-        Dim deadline As Date = Now.AddSeconds(60)
-        While objParam.LastJob = lastJob AndAlso Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
-        Dim stored As Integer = objParam.LastJob
+        Dim stored As Integer = StoredJob(lastJob)
         Assert.NotEqual(lastJob, stored)
-        ' The consumer's completion goes on redrawing the stored job on MainConnection.
-        deadline = Now.AddSeconds(3)
-        While Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Test WHERE BTIME_MS > 0 AND BFORCE_GF > 0 AND IDJOB = @p0", stored)))
         Assert.True(CType(Scalar("SELECT FECURVE FROM Test WHERE IDJOB = @p0", stored), Byte()).Length > 100)
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JobQueue WHERE IDJOB = @p0", queued)))
